@@ -1,0 +1,54 @@
+Partial Public Class frmGTheraphy
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents txtPlace As DevComponents.DotNetBar.Controls.RichTextBoxEx
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtTheme As DevComponents.DotNetBar.Controls.RichTextBoxEx
+    Friend WithEvents lblProgTitle As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtProgram As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtHost As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cmbJinchal As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents dtpEtime As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents dtpStime As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents btnContentSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnContent As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnPlaceSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnPlace As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnThemeSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnTheme As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents sprHis As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprHis_과거력조회 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents txtSexAge As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtSuname As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtChart As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtSContent As DevComponents.DotNetBar.Controls.RichTextBoxEx
+    Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents btnSelect As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnAdd As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnChartHis As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnSContentSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnSContent As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctmsList As ContextMenuStrip
+    Friend WithEvents 전체추가 As ToolStripMenuItem
+    Friend WithEvents 선택추가 As ToolStripMenuItem
+    Friend WithEvents 과거력보기 As ToolStripMenuItem
+    Friend WithEvents ctmsTarget As ContextMenuStrip
+    Friend WithEvents 전체삭제 As ToolStripMenuItem
+    Friend WithEvents 선택삭제 As ToolStripMenuItem
+    Friend WithEvents 과거력보기Tar As ToolStripMenuItem
+    Friend WithEvents btnPreview As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ctmsHistory As ContextMenuStrip
+    Friend WithEvents 엑셀저장 As ToolStripMenuItem
+    Friend WithEvents cmbWard As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents chk전문치료여부 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents 열위치변경 As ToolStripMenuItem
+    Friend WithEvents btnBatchSign As DevExpress.XtraEditors.SimpleButton
+End Class

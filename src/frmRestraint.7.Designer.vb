@@ -1,0 +1,63 @@
+Partial Class frmRestraint
+    Inherits DevComponents.DotNetBar.OfficeForm
+    Implements pelnodexModCommon.IRestraintListener
+
+    Friend WithEvents txtEfperformer As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents dtpEfYmd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtEfindicator As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents lbldoDay As DevComponents.DotNetBar.LabelX
+    Friend WithEvents PanelEx2 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtDiagnosis As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtAge As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtSex As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtSuname As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtChart As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem2 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents PanelEx15 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents PanelEx16 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents LabelX25 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents PanelEx13 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents PanelEx14 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents Rtb_ExtReason As System.Windows.Forms.RichTextBox
+    Friend WithEvents PanelEx11 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents PanelEx12 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents Rtb_detailReason As System.Windows.Forms.RichTextBox
+    Friend WithEvents LabelX23 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX24 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents dtpWrYmd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents chkExtension As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents txtRlpp2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtRlpp1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents lblRlpSign As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblRliSign As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtEfpp2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents lblefpSign As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblEfiSign As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX33 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents pb_efisign As System.Windows.Forms.PictureBox
+    Friend WithEvents pb_efpSign As System.Windows.Forms.PictureBox
+    Friend WithEvents pb_RliSign As System.Windows.Forms.PictureBox
+    Friend WithEvents pb_RlpSign As System.Windows.Forms.PictureBox
+    Public WithEvents btnNew As DevComponents.DotNetBar.ButtonX
+    Public WithEvents btnModify As DevComponents.DotNetBar.ButtonX
+    Public WithEvents btnDelete As DevComponents.DotNetBar.ButtonX
+    Public WithEvents btnExit As DevComponents.DotNetBar.ButtonX
+    Public WithEvents btnPrint As DevComponents.DotNetBar.ButtonX
+    Public WithEvents btnSearchsk As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents PanelEx10 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cmbListSearch As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents cmbcondition As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents PanelEx17 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents PanelEx20 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents PanelEx19 As DevComponents.DotNetBar.PanelEx
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmRestraint
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents PanelEx18 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents lblRlpSdel As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblRliSdel As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblefpSdel As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblEfiSdel As DevComponents.DotNetBar.LabelX
+    Friend WithEvents dtpWrTime As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents dtpRlTime As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents dtpEfTime As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents PanelEx21 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents txtibymd As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtjinchal As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtyuhyung As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents btnSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents MenuBar As DevComponents.DotNetBar.ContextMenuBar
+    Friend WithEvents mnuMonitor As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuDelete As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuDeleteAll As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents lblAuto As Label
+    Friend WithEvents CMS_history As ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents lblRliSearch As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblRlpSearch As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblEfiSearch As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblefpSearch As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtPsearch As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Splitter1 As Splitter
+    Friend WithEvents btnR2Save As Button
+    Friend WithEvents btnR2Search As Button
+    Friend WithEvents btnR1Save As Button
+    Friend WithEvents btnR1Search As Button
+    Public WithEvents btnAllConf As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents txtbscode As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents chk_Reason07 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents chk_kind03 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents dtpIbdate As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX26 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents sprRecord As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprRecord_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents lblHjx As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblshx As DevComponents.DotNetBar.LabelX
+    Friend WithEvents pnlNS As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents swbSayuM As DevComponents.DotNetBar.Controls.SwitchButton
+    Friend WithEvents lblNurseCode As DevComponents.DotNetBar.LabelX
+    Friend WithEvents pnlSayuM As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents pnlSayuMSpr As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents sprSayu As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents pnlSayuMTop As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btnSayuAdd As Button
+    Friend WithEvents sprSayu_Sheet1 As FarPoint.Win.Spread.SheetView
+End Class

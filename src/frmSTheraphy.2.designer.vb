@@ -1,0 +1,54 @@
+Partial Class frmSTheraphy
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents pnlTitle As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents btnExit As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnPrint As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnSetting As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnCancel As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnDelete As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents tabList As DevComponents.DotNetBar.TabControl
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents tabi입원리스트 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents dtiYmd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents tabi작성리스트 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents cmbGroup As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents lblGroup As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cmbSil As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents lblSil As DevComponents.DotNetBar.LabelX
+    Friend WithEvents sprList As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprList_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents txtSearch As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents lblChart As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cmbJinchal As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents pnlHistory As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents Splitter3 As System.Windows.Forms.Splitter
+    Friend WithEvents sprHistory As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprHistory_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprList_Sheet2 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprList_Sheet3 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprList2 As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprList2_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprList2_Sheet2 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents btnNeyongSelect As System.Windows.Forms.Button
+    Friend WithEvents btnNeyongSave As System.Windows.Forms.Button
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents chkNotTime As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtContent As DevComponents.DotNetBar.Controls.RichTextBoxEx
+    Friend WithEvents optWe As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents optIb As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents chkHistoryAll_Gubun As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents sprChart As FarPoint.Win.Spread.FpSpread
+End Class
