@@ -1,4 +1,4 @@
-Imports pelnodexModels
+Imports cspModels
 
 ''' <summary>
 ''' Three separately callable clear operations; the interface defines no order among them.

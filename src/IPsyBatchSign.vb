@@ -1,5 +1,5 @@
-Imports pelnodexModels
-Imports pelnodexModCommon
+Imports cspModels
+Imports cspModCommon
 
 ''' <summary>
 ''' View contract: the presenter handles OnSearch and OnSign and reads StartDate, EndDate and

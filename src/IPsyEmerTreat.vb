@@ -1,5 +1,5 @@
-Imports pelnodexModels
-Imports pelnodexModCommon
+Imports cspModels
+Imports cspModCommon
 
 ''' <summary>
 ''' Maps a signAuto string to a signature Image; IPsyBatchSign exposes one through GetSignImage.

@@ -10,7 +10,6 @@ Imports System.ComponentModel
 Imports DevComponents.DotNetBar
 Imports cspModCommon
 
-Imports cspModCommon.IRestraintListener
 Imports cspControls.usrControl
 Imports cspModels
 Imports cspCalculateStructure

@@ -1,9 +1,9 @@
-Imports pelnodexControls
-Imports pelnodexModCommon
-Imports pelnodexModCommon.csStructures
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.PatientGroupRepository
-Imports pelnodexModels.Cs2002
+Imports cspControls
+Imports cspModCommon
+Imports cspModCommon.csStructures
+Imports cspModCommon.modCommon
+Imports cspModCommon.PatientGroupRepository
+Imports cspModels.Cs2002
 Imports cyroTix.modPsyTheraphy
 Imports FarPoint.Win
 Imports FarPoint.Win.Spread

@@ -1,12 +1,12 @@
 Imports System.Text
-Imports pelnodexModCommon
-Imports pelnodexModCommon.clsSpread
-Imports pelnodexModCommon.PStatusData
-Imports pelnodexModCommon.PsyGroupTherapyModel
-Imports pelnodexModCommon.StringToShortDateStringExtensions
-Imports pelnodexModComSpread
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexVarSetup.clsVarSetup
+Imports cspModCommon
+Imports cspModCommon.clsSpread
+Imports cspModCommon.PStatusData
+Imports cspModCommon.PsyGroupTherapyModel
+Imports cspModCommon.StringToShortDateStringExtensions
+Imports cspModComSpread
+Imports cspModComSpread.modComSpread
+Imports cspVarSetup.clsVarSetup
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports MySql.Data.MySqlClient
@@ -15,19 +15,19 @@ Imports System.Collections.Generic
 Partial Public Class frmGTheraphy
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Private selectedPgAutoValue As Long
     Private Property SelectedPgAuto As Long
         Get
-            Return selectedPgAutoValue
+            Return _selectedPgAuto
         End Get
         Set(value As Long)
-            selectedPgAutoValue = value
+            _selectedPgAuto = value
+            SetBatchSignVisible()
         End Set
     End Property
 
 
     Private Sub DisplayHistory(skipCount As Integer)
-        Dim resultList As List(Of pelnodexModCommon.PsyGroupTherapyModel) = New pelnodexModCommon.PsyGroupTherapyRepository(psyGubun).GetHistories(skipCount, 500) '주어진 조건에 맞는 데이터를 조회한다
+        Dim resultList As List(Of cspModCommon.PsyGroupTherapyModel) = New cspModCommon.PsyGroupTherapyRepository(psyGubun).GetHistories(skipCount, 500) '주어진 조건에 맞는 데이터를 조회한다
         Dim sv As SheetView = sprHis.Sheets(0)
 
         ' A skip count of 0 starts a fresh list. Any other value appends the next page of up to
@@ -38,7 +38,7 @@ Partial Public Class frmGTheraphy
 
         If resultList.Count = 0 Then Return
 
-        For Each row As pelnodexModCommon.PsyGroupTherapyModel In resultList
+        For Each row As cspModCommon.PsyGroupTherapyModel In resultList
             CellX(sv, nextRowIndex, "날짜").Value = row.Ymd.ToShortDateString
             CellX(sv, nextRowIndex, "주제").Value = row.Theme
             CellX(sv, nextRowIndex, "장소").Value = row.Place

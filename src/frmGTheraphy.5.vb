@@ -1,6 +1,6 @@
-Imports pelnodexModCommon
-Imports pelnodexModels
-Imports pelnodexVarSetup
+Imports cspModCommon
+Imports cspModels
+Imports cspVarSetup
 
 Partial Public Class frmGTheraphy
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -298,6 +298,7 @@ Partial Public Class frmGTheraphy
                 dr.Cancel = psR.Cancel
                 dr.Weibgu = psR.Weibgu
                 dr.Ymd = psR.Ymd
+                dr.Stime = pgR.sTime : dr.Etime = pgR.eTime
                 dr.UserName = psR.inUser
                 dr.Chart = psR.Chart
                 dr.Jinchal = psR.Jinchal
@@ -437,16 +438,6 @@ Partial Public Class frmGTheraphy
         ' Reached only on success; an early return keeps the loaded record and the edit flag.
         psyEdit = False : psyGroupRecordClear(Me.pgR)
         Return True
-    End Function
-
-    ''' <summary>
-    ''' Makes a value fit inside a single-quoted MySQL literal. Backslashes are doubled because
-    ''' MySQL treats them as escapes, and quotes are doubled. For example, a'b\c becomes a''b\\c,
-    ''' and Nothing becomes an empty literal.
-    ''' </summary>
-    Private Shared Function SqlText(value As String) As String
-        If value Is Nothing Then Return ""
-        Return value.Replace("\", "\\").Replace("'", "''")
     End Function
 
     ''' <summary>

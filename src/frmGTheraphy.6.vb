@@ -1,5 +1,5 @@
 Imports FarPoint.Win.Spread
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmGTheraphy
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -497,7 +497,7 @@ Partial Public Class frmGTheraphy
 
     Private Sub PsyPrint(ByVal Sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
-        Dim CPD As New pelnodexDrawPrint.clsDrawPrint
+        Dim CPD As New cspDrawPrint.clsDrawPrint
         CPD.Set_Position(e, 100, 150, 0, 0)
 
         ' NowPage is increased before drawing, so PrintForm and PrintData see a 1-based page

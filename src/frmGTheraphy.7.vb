@@ -1,12 +1,12 @@
-Imports pelnodexModCommon
-Imports pelnodexModComSpread
-Imports pelnodexControls
-Imports pelnodexModels.Cs2002
+Imports cspModCommon
+Imports cspModComSpread
+Imports cspControls
+Imports cspModels.Cs2002
 
 Partial Public Class frmGTheraphy
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Private Sub PrintData(ByVal dPrt As pelnodexDrawPrint.clsDrawPrint)
+    Private Sub PrintData(ByVal dPrt As cspDrawPrint.clsDrawPrint)
         Dim Sign As Image
         Dim ioSign As Image
 
@@ -147,7 +147,7 @@ Partial Public Class frmGTheraphy
     ''' Draws only the frame, labels and logo from PrintForm, with no session values.
     ''' </summary>
     Private Sub GroupTheraphyPrint(ByVal Sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
-        Dim dPrt As pelnodexDrawPrint.clsDrawPrint = New pelnodexDrawPrint.clsDrawPrint
+        Dim dPrt As cspDrawPrint.clsDrawPrint = New cspDrawPrint.clsDrawPrint
 
         dPrt.Set_Position(e, 100, 150, 0, 0)
 
@@ -155,9 +155,9 @@ Partial Public Class frmGTheraphy
         dPrt = Nothing
     End Sub
 
-    Private Sub PrintForm(ByVal dPrt As pelnodexDrawPrint.clsDrawPrint)
+    Private Sub PrintForm(ByVal dPrt As cspDrawPrint.clsDrawPrint)
         Dim LogoImage As Image = Nothing
-        pelnodexModCommon.modCommon.LogoSearch(LogoImage)
+        cspModCommon.modCommon.LogoSearch(LogoImage)
         dPrt.Font("굴림", 26, FontStyle.Bold, GraphicsUnit.Point, 1, False)
         dPrt.myCelText_ForVB(Get_ProgName(False), 8, 16, 5, 95, "C", 0, 0, Nothing, -1, False, 0.45F)
 
@@ -406,11 +406,12 @@ Partial Public Class frmGTheraphy
         Call tr.ShowPsyBatchSign(gUsrR, EMRDocSignAuto, _selectedPgAuto)
     End Sub
 
-    Private Sub cmbPList_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbPList_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbPList.SelectedIndexChanged
+        If FormLoadChk = False Then Exit Sub
         ListLoad()
     End Sub
 
-    Private Sub BtnJyAutoSave_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BtnJyAutoSave_Click(sender As System.Object, e As System.EventArgs) Handles BtnJyAutoSave.Click
         Dim fr As New frmJyDelWithPS
         ' Today's date as yyyyMMdd picks the Saup that gUsrR.Jinchal belongs to.
         Dim nalja = DateTime.Now.ToString("yyyyMMdd")
@@ -452,7 +453,7 @@ Partial Public Class frmGTheraphy
             End If
         Next
         ' This message appears even when no entry was deleted.
-        pelnodexModCommon.modCommon.Msg("DC 저장이 완료되었습니다.", MessageBoxButtons.OK, 1, "")
+        cspModCommon.modCommon.Msg("DC 저장이 완료되었습니다.", MessageBoxButtons.OK, 1, "")
     End Sub
 
     '치료정보의 자료를 정신과 자동수가 기준으로 변경

@@ -1,10 +1,10 @@
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports MySql.Data.MySqlClient
-Imports pelnodexCalculateStructure
-Imports pelnodexCalculateStructure.clsCalculateStructure
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
+Imports cspCalculateStructure
+Imports cspCalculateStructure.clsCalculateStructure
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
 
 Public Class frmPrintRR
 
@@ -512,7 +512,7 @@ Public Class frmPrintRR
                     ' signature span. An empty string, or a load that returns Nothing, leaves the
                     ' cell blank.
                     If psyRM.RRM_writerSign.Length Then
-                        siSign = pelnodexModCommon.modCommon.ImgLoad(psyRM.RRM_writerSign)
+                        siSign = cspModCommon.modCommon.ImgLoad(psyRM.RRM_writerSign)
                         If siSign IsNot Nothing Then
                             Sv.Cells(line, 35).Value = siSign
                             Sv.Cells(line, 35).CellType = New ImageCellType With {.Style = FarPoint.Win.RenderStyle.Stretch}

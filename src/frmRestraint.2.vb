@@ -3,13 +3,13 @@ Imports FarPoint.Win
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Excel
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.Constants
-Imports pelnodexModComRecord.modComRecord
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModCommon.Constants
+Imports cspModComRecord.modComRecord
+Imports cspModComSpread.modComSpread
 Partial Public Class frmRestraint
     Inherits DevComponents.DotNetBar.OfficeForm
-    Implements pelnodexModCommon.IRestraintListener
+    Implements cspModCommon.IRestraintListener
 
     Public Sub New()
         InitializeComponent()
@@ -17,7 +17,7 @@ Partial Public Class frmRestraint
         AddHandler Me.Disposed, Sub() UnregisterListener()
     End Sub
 
-    Public Function firstSetting(ByVal tUsrR As pelnodexVarSetup.clsVarSetup.userRecord, Chart As String, EMRSignAuto As String, PJINCHAL As String) As Boolean
+    Public Function firstSetting(ByVal tUsrR As cspVarSetup.clsVarSetup.userRecord, Chart As String, EMRSignAuto As String, PJINCHAL As String) As Boolean
         Dim i As Integer
         SpreadSetCursor(Me, True)
 

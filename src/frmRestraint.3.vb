@@ -1,10 +1,10 @@
-Imports pelnodexCalculateStructure
+Imports cspCalculateStructure
 Imports ComPublic
-Imports pelnodexControls
-Imports pelnodexModCommon
-Imports pelnodexModComRecord
-Imports pelnodexModels
-Imports pelnodexVarSetup
+Imports cspControls
+Imports cspModCommon
+Imports cspModComRecord
+Imports cspModels
+Imports cspVarSetup
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread.Model

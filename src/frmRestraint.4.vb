@@ -1,12 +1,12 @@
 Imports ComPublic.RecordHelp
 Imports ComPublic
-Imports pelnodexModComRecord
-Imports pelnodexVarSetup.clsVarSetup
-Imports pelnodexModCommon
-Imports pelnodexModComSpread
+Imports cspModComRecord
+Imports cspVarSetup.clsVarSetup
+Imports cspModCommon
+Imports cspModComSpread
 Imports FarPoint.Win.Spread
-Imports pelnodexModels
-Imports pelnodexModCommon.clsComm
+Imports cspModels
+Imports cspModCommon.clsComm
 
 Partial Public Class frmRestraint
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -694,7 +694,7 @@ Partial Public Class frmRestraint
         End If
 
         If WSREC.Setup30 = "Y" Then
-            CertRequest(pelnodexModCommon.SaveLogKind.격리강박se, RR.Ymd, RR.Time, Nothing)
+            CertRequest(cspModCommon.SaveLogKind.격리강박se, RR.Ymd, RR.Time, Nothing)
         End If
 
         TabC.SelectedTabIndex = 0

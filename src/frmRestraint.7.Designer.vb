@@ -1,6 +1,6 @@
 Partial Class frmRestraint
     Inherits DevComponents.DotNetBar.OfficeForm
-    Implements pelnodexModCommon.IRestraintListener
+    Implements cspModCommon.IRestraintListener
 
     Friend WithEvents txtEfperformer As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents dtpEfYmd As DevComponents.Editors.DateTimeAdv.DateTimeInput

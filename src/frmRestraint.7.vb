@@ -7,10 +7,10 @@ Imports DevComponents.Editors.DateTimeAdv
 Imports DevComponents.DotNetBar
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
-Imports pelnodexModCommon
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread
-Imports pelnodexCalculateStructure
+Imports cspModCommon
+Imports cspModCommon.modCommon
+Imports cspModComSpread
+Imports cspCalculateStructure
 
 Partial Public Class frmRestraint
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -84,9 +84,9 @@ Partial Public Class frmRestraint
 
         ' This local RR shadows the form's RR, so the right-hand sides must keep the Me. prefix.
         ' Without it, each field would be assigned to itself.
-        Dim RR As pelnodexCalculateStructure.clsCalculateStructure.RestraintRecord
+        Dim RR As cspCalculateStructure.clsCalculateStructure.RestraintRecord
         '변수 초기화
-        RR = New pelnodexCalculateStructure.clsCalculateStructure.RestraintRecord
+        RR = New cspCalculateStructure.clsCalculateStructure.RestraintRecord
 
 
         RR.Auto = Me.RR.Auto

@@ -1,6 +1,6 @@
-Imports pelnodexModels
-Imports pelnodexModCommon
-Imports pelnodexModComRecord
+Imports cspModels
+Imports cspModCommon
+Imports cspModComRecord
 Imports System.Drawing.Imaging
 Imports FarPoint.Win.Spread
 
@@ -32,7 +32,7 @@ Partial Public Class frmRestraint
     ''' and Friend limits access to the assembly, so code outside the assembly can reach only this
     ''' one.
     ''' </summary>
-    Public mUsrR As pelnodexVarSetup.clsVarSetup.userRecord
+    Public mUsrR As cspVarSetup.clsVarSetup.userRecord
 
     Friend RR As RestraintRecord
 

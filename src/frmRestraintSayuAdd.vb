@@ -1,5 +1,5 @@
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexModCommon.modCommon
+Imports cspModComSpread.modComSpread
+Imports cspModCommon.modCommon
 Imports MySql.Data.MySqlClient
 
 Public Class frmRestraintSayuAdd

@@ -76,7 +76,7 @@ Partial Public Class frmSTheraphy
         Return True
     End Function
 
-    Private Sub btnSave_Click(sender As Object, e As EventArgs)
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click, btnReSave.Click
         ' Save and ReSave share this handler. The flag records which of the two buttons raised the
         ' event.
         Dim reSaveClicked As Boolean = sender.Name = btnReSave.Name
@@ -380,7 +380,7 @@ Partial Public Class frmSTheraphy
 #End Region
 
 #Region "치료대상환자 등록 선택버튼 클릭"
-    Private Sub btnPSelect_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnPSelect_Click(sender As System.Object, e As System.EventArgs) Handles btnPSelect.Click
         Dim psR As psySingleRecord = Nothing
         With sprChart.Sheets(0)
             If .RowCount > 0 AndAlso .ActiveRowIndex > -1 Then

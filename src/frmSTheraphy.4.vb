@@ -1,9 +1,9 @@
 Option Explicit On
 Imports FarPoint.Win.Spread
-Imports pelnodexCalculateStructure.modMain
-Imports pelnodexVarSetup.clsVarSetup
-Imports pelnodexModCommon
-Imports pelnodexModComSpread
+Imports cspCalculateStructure.modMain
+Imports cspVarSetup.clsVarSetup
+Imports cspModCommon
+Imports cspModComSpread
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmSTheraphy
@@ -42,7 +42,7 @@ Partial Public Class frmSTheraphy
              ORDER BY ps_ymd DESC, ps_stime DESC, ps_gubun "
 
 
-        Dim records = modCommon.DpQuery(Of pelnodexModels.Cs2002.psysingletherapy)(modCommon.myCon, sqlstr, New With {tpsR.Gubun, tpsR.Saup, tpsR.Chart, tpsR.Weibgu}, "cs2002")
+        Dim records = modCommon.DpQuery(Of cspModels.Cs2002.psysingletherapy)(modCommon.myCon, sqlstr, New With {tpsR.Gubun, tpsR.Saup, tpsR.Chart, tpsR.Weibgu}, "cs2002")
 
         Dim cnt As Integer
         Dim tpReads() As psySingleRecord
@@ -346,7 +346,7 @@ Partial Public Class frmSTheraphy
             ' Only "1" means inpatient. Any other value shows as outpatient.
             .Cells(iRow, .Columns("외/입").Index).Value = If(psR.Weibgu = "1", "입원", "외래")
             .Cells(iRow, .Columns("입원일자").Index).Value = Format(Val(psR.Ibymd), "0000-00-00")
-            .Cells(iRow, .Columns("병실").Index).Value = pelnodexModCommon.modCommon.Bstrim(psR.bsCode, 0)
+            .Cells(iRow, .Columns("병실").Index).Value = cspModCommon.modCommon.Bstrim(psR.bsCode, 0)
             .Cells(iRow, .Columns("코드").Index).Value = psR.Gubun
             .Cells(iRow, .Columns("약수가명칭").Index).Value = modDataSeek.ysNameSeek(psR.Gubun, False)
         End With
@@ -417,7 +417,7 @@ Partial Public Class frmSTheraphy
     End Sub
 
 
-    Private Sub optOne_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optOne_CheckedChanged(sender As Object, e As EventArgs) Handles optOne.CheckedChanged, optBatch.CheckedChanged
 
         ' Ignored while the form is still loading, and when a box is being unchecked.
         If FormLoadChk = False Then Exit Sub
@@ -427,7 +427,7 @@ Partial Public Class frmSTheraphy
         Clear(True)
     End Sub
 
-    Private Sub UserCalendar1_CellDoubleClicked(SelDate As DateTime)
+    Private Sub UserCalendar1_CellDoubleClicked(SelDate As DateTime) Handles UserCalendar1.CellDoubleClicked
 
         dtiYmd.Value = SelDate
 
@@ -455,7 +455,7 @@ Partial Public Class frmSTheraphy
         ListLoad(False)
     End Sub
 
-    Private Sub sprList2_ActiveSheetChanged(sender As Object, e As EventArgs) Handles sprList2.ActiveSheetChanged
+    Private Sub sprList2_ActiveSheetChanged(sender As Object, e As EventArgs) Handles sprList2.ActiveSheetChanged, sprList.ActiveSheetChanged
 
         If FormLoadChk = False Then Exit Sub
 

@@ -92,7 +92,7 @@ Partial Public Class frmSTheraphy
         End If
     End Sub
 
-    Private Sub lblChart_Click(sender As Object, e As EventArgs)
+    Private Sub lblChart_Click(sender As Object, e As EventArgs) Handles lblChart.Click
         Dim SS As Object = DllReflection("cspSeek.dll", "clsSeek")
         Dim getChart As String = Nothing
 
@@ -103,7 +103,7 @@ Partial Public Class frmSTheraphy
         End If
     End Sub
 
-    Private Sub optWe_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optWe_CheckedChanged(sender As Object, e As EventArgs) Handles optIb.CheckedChanged, optWe.CheckedChanged
         If FormLoadChk AndAlso CType(sender, DevComponents.DotNetBar.Controls.CheckBoxX).Checked = True Then
             Weib_Display()
             ListLoad(False)
@@ -140,7 +140,7 @@ Partial Public Class frmSTheraphy
         tabi입원리스트.Text = If(IO, "입원 리스트", "외래 리스트")
     End Sub
 
-    Private Sub sprHistory_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs)
+    Private Sub sprHistory_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprHistory.CellDoubleClick
         If e.ColumnHeader = True Then Exit Sub
         With sprHistory.Sheets(0)
             If e.Column = .Columns("내용").Index Then
@@ -207,7 +207,7 @@ Partial Public Class frmSTheraphy
         SQL = SQL & " kcl_version = 'psysingletherapy20200219' "
         My_EXECUTE(myCon, SQL, WSREC.DBDir)
     End Sub
-    Private Sub sprList_CellClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs)
+    Private Sub sprList_CellClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprList.CellClick, sprList2.CellClick
         Dim FS As FarPoint.Win.Spread.FpSpread = sender
         Dim SH As FarPoint.Win.Spread.SheetView
 
@@ -227,12 +227,12 @@ Partial Public Class frmSTheraphy
                         SetActiveCell_RClick(sprList2, e)
                         일괄추가ToolStripMenuItem.Visible = False
                     End If
-                    BatchContextMenu.Show(System.Windows.Forms.Cursor.Position)
+                    ctms.Show(System.Windows.Forms.Cursor.Position)
                 End If
         End Select
         SH = Nothing
     End Sub
-    Private Sub sprList_TextTipFetch(sender As Object, e As FarPoint.Win.Spread.TextTipFetchEventArgs)
+    Private Sub sprList_TextTipFetch(sender As Object, e As FarPoint.Win.Spread.TextTipFetchEventArgs) Handles sprList.TextTipFetch
         Dim SH As FarPoint.Win.Spread.SheetView
         SH = sprList.ActiveSheet
 
@@ -253,7 +253,7 @@ Partial Public Class frmSTheraphy
         chkChartLoad_Jinchal.Checked = mySet.TherapySettings.UseChartLoad
         mySet.TherapySettings.ctrlSize.Load(Me)
     End Sub
-    Private Sub txtContent_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtContent_KeyDown(sender As Object, e As KeyEventArgs) Handles txtContent.KeyDown
         Try
             If (e.Control = True AndAlso e.KeyCode = Keys.V) Then
                 Clipboard.SetText(Clipboard.GetText(TextDataFormat.Rtf), TextDataFormat.Rtf)
@@ -265,7 +265,7 @@ Partial Public Class frmSTheraphy
 
         End Try
     End Sub
-    Private Sub 일괄추가ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 일괄추가ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 일괄추가ToolStripMenuItem.Click
         optBatch.Checked = True
         With Me.sprList.ActiveSheet
             Dim sList As New List(Of psySingleRecord)
@@ -281,23 +281,23 @@ Partial Public Class frmSTheraphy
     End Sub
 
     '..진찰의 변경 이벤트
-    Private Sub chkLoadJinchal_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkLoadJinchal_CheckedChanged(sender As Object, e As EventArgs) Handles chkChartLoad_Jinchal.CheckedChanged
         If FormLoadChk = False Then Exit Sub
         mySet.TherapySettings.UseChartLoad = chkChartLoad_Jinchal.Checked
     End Sub
-    Private Sub btn화면저장_Click(sender As Object, e As EventArgs)
+    Private Sub btn화면저장_Click(sender As Object, e As EventArgs) Handles btn화면저장.Click
         mySet.TherapySettings.ctrlSize.Save(Me)
     End Sub
-    Private Sub btn화면초기화_Click(sender As Object, e As EventArgs)
+    Private Sub btn화면초기화_Click(sender As Object, e As EventArgs) Handles btn화면초기화.Click
         mySet.TherapySettings.ctrlSize.Clear()
     End Sub
-    Private Sub 일괄삭제ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 일괄삭제ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 일괄삭제ToolStripMenuItem.Click
         If PsyDeleteFromList() Then
             Clear(True)
             ListLoad(False)
         End If
     End Sub
-    Private Sub sprHistory_TopChange(sender As Object, e As FarPoint.Win.Spread.TopChangeEventArgs)
+    Private Sub sprHistory_TopChange(sender As Object, e As FarPoint.Win.Spread.TopChangeEventArgs) Handles sprHistory.TopChange
         If FormLoadChk = False Then Exit Sub
         Dim SS As FarPoint.Win.Spread.SheetView
         SS = sprHistory.ActiveSheet
@@ -309,13 +309,13 @@ Partial Public Class frmSTheraphy
         End If
         SS = Nothing
     End Sub
-    Private Sub sprHistory_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub sprHistory_KeyDown(sender As Object, e As KeyEventArgs) Handles sprHistory.KeyDown
         If e.Control = True And e.KeyCode = Keys.F Then
             HistoryKeywordSearch()
         End If
     End Sub
     Private Sub HistoryKeywordSearch()
-        clsKeyword.Search(Format(dtiYmd.Value, "yyyyMMdd"), sprHistory, AddressOf HistoryLoad_Keyword)
+        clsKeyword.Search(Format(dtiYmd.Value, "yyyyMMdd"), sprHistory, New HistoryDelegate(AddressOf HistoryLoad_Keyword))
     End Sub
 
     Private Sub HistoryLoad_Keyword(sDt As Date, eDt As Date, keywordList As List(Of String))
@@ -464,10 +464,10 @@ Partial Public Class frmSTheraphy
 
         Return PsyList
     End Function
-    Private Sub dtiStime_Leave(sender As Object, e As EventArgs)
+    Private Sub dtiStime_Leave(sender As Object, e As EventArgs) Handles dtiStime.Leave
         CheckDuration()
     End Sub
-    Private Sub dtiEtime_Leave(sender As Object, e As EventArgs)
+    Private Sub dtiEtime_Leave(sender As Object, e As EventArgs) Handles dtiEtime.Leave
         CheckDuration()
     End Sub
 End Class

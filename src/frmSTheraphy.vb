@@ -48,7 +48,7 @@ Partial Public Class frmSTheraphy
     Friend WithEvents btnReSave As DevComponents.DotNetBar.ButtonX
     Friend WithEvents cmbWard As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents lnkTitle As LinkLabel
-    Friend WithEvents BatchContextMenu As ContextMenuStrip
+    Friend WithEvents ctms As ContextMenuStrip
     Friend WithEvents 일괄추가ToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents UserFlyOutPanel1 As cspControls.UserFlyOutPanel
     Friend WithEvents GroupBox1 As GroupBox
