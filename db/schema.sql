@@ -525,7 +525,22 @@ CREATE TABLE IF NOT EXISTS `bs` (
 CREATE TABLE IF NOT EXISTS `bsbase` (
   bsb_index VARCHAR(100) DEFAULT '',
   bsb_station VARCHAR(100) DEFAULT '',
-  bsb_stationname VARCHAR(100) DEFAULT ''
+  bsb_stationname VARCHAR(100) DEFAULT '',
+  bsb_upstation VARCHAR(100) DEFAULT ''
+);
+
+-- settings per business unit (SetupData: the logo)
+CREATE TABLE IF NOT EXISTS `setup` (
+  st_saup VARCHAR(2) NOT NULL PRIMARY KEY,
+  st_logo MEDIUMBLOB
+);
+
+-- names of codes by kind (CodeMyungSeek), e.g. cb_kind '유형' = insurance type
+CREATE TABLE IF NOT EXISTS `codebase` (
+  cb_kind VARCHAR(20) NOT NULL,
+  cb_code VARCHAR(20) NOT NULL,
+  cb_myung VARCHAR(100) DEFAULT '',
+  PRIMARY KEY (cb_kind, cb_code)
 );
 
 -- patient master
@@ -719,6 +734,16 @@ CREATE TABLE IF NOT EXISTS `history` (
   dd_myung VARCHAR(100) DEFAULT ''
 );
 
+-- setup switches by section (clsBaseList / BaseListR), e.g. ('정신과','모니터링간호기록전송','1'), ('정신과','입력구분','2')
+CREATE TABLE IF NOT EXISTS `baselist` (
+  bl_section VARCHAR(50) NOT NULL,
+  bl_name VARCHAR(50) NOT NULL,
+  bl_value VARCHAR(100) DEFAULT '',
+  PRIMARY KEY (bl_section, bl_name)
+);
+
+-- saup 02 has its own billing database; its monthly tables are made on demand from the blocks below.
+CREATE DATABASE IF NOT EXISTS jinryo02 DEFAULT CHARACTER SET utf8mb4;
 CREATE DATABASE IF NOT EXISTS jinryo01 DEFAULT CHARACTER SET utf8mb4;
 USE jinryo01;
 

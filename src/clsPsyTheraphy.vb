@@ -207,7 +207,7 @@ Public Class clsPsyTheraphy
             .Yuhyung = dataTryGet("rr_yuhyung")
             .Jinchal = dataTryGet("rr_jinchal")
             .Sex = dataTryGet("rr_sex")
-            .Age = dataTryGet("rr_sge")
+            .Age = dataTryGet("rr_age")
             .Diagnosis = dataTryGet("rr_diagnosis")
 
             .efYmd = dataTryGet("rr_efYmd")

@@ -37,22 +37,25 @@ Public Class frmJyDelWithPS
         Dim tbl As String = WSREC.JinryoDir & Saup
         Dim sqlstr As String = $" SELECT jy_auto, jy_myung, jy_yscode, jy_chart, jy_yuhyung, jy_saup, jy_jinchal, jy_ymd,
              ps_jyauto, ps_suname, ps_sex, ps_age, ps_bscode, ps_ibymd 
-             FROM {tbl}.jy202411 j
+             FROM {tbl}.jy{Strings.Left(jyto, 6)} j
              LEFT JOIN psysingletherapy p 
              on (jy_yscode = ps_yscode and jy_chart = ps_chart and jy_ymd = ps_ymd and jy_saup = ps_saup and jy_weibgu = ps_weibgu)
-             WHERE j.jy_dc <> '1' AND p.ps_cancel <> '1' and jy_ymd >= '20241101' "
+             WHERE j.jy_dc <> '1' AND p.ps_cancel <> '1' and jy_ymd BETWEEN @Symd AND @Eymd "
 
         ' The split column is ps_jyauto, so every jy_ column must stay before it in the SELECT and
         ' every ps_ column after it.
-        Dim psjys As IEnumerable(Of JyPs) = DpQuery(Of TreatmentRecord, psysingletherapy, JyPs)(myCon, sqlstr, Function(JY, PST) New JyPs() With {.JY = JY, .PST = PST}, "", "cs2002", "ps_jyauto")
+        Dim psjys As IEnumerable(Of JyPs) = DpQuery(Of TreatmentRecord, psysingletherapy, JyPs)(myCon, sqlstr, Function(JY, PST) New JyPs() With {.JY = JY, .PST = PST}, New With {.Symd = jyto, .Eymd = jyfr}, "cs2002", "ps_jyauto")
         Dim shtS As FarPoint.Win.Spread.SheetView = sprList.Sheets(0)
         Dim cRow As Integer
+        shtS.RowCount = 0
         For Each psjy In psjys
             Dim pS As psysingletherapy = psjy.PST
             Dim jY As TreatmentRecord = psjy.JY
 
             ' Only entries whose matched therapy row has JyAuto 0 are listed.
             If pS.JyAuto = 0 Then
+                shtS.RowCount = cRow + 1
+                CellX(shtS, cRow, "C").CellType = New FarPoint.Win.Spread.CellType.CheckBoxCellType
                 ' The whole pair is kept in the checkbox cell's Tag so that JYDel can recover the
                 ' TreatmentRecord for this row.
                 CellX(shtS, cRow, "C").Tag = psjy

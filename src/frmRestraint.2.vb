@@ -19,6 +19,8 @@ Partial Public Class frmRestraint
 
     Public Function firstSetting(ByVal tUsrR As cspVarSetup.clsVarSetup.userRecord, Chart As String, EMRSignAuto As String, PJINCHAL As String) As Boolean
         Dim i As Integer
+        mUsrR = tUsrR
+        Me.PJinchal = PJINCHAL
         SpreadSetCursor(Me, True)
 
         Me.Text = "격리강박 기록지[" & tUsrR.ID & "-" & tUsrR.Name & "]"

@@ -54,7 +54,7 @@ Partial Public Class frmRestraint
 
                 ' jyDelete runs only if PsDeleteByRR returned a positive key.
                 If ps_auto > 0 Then
-                    isDelete = modPsyTheraphy.jyDelete(doctor_chart, RR.Chart, RR.Ymd, ps_auto, "NN100", mUsrR, EMRSignAuto)
+                    Call modPsyTheraphy.jyDelete(doctor_chart, RR.Chart, RR.Ymd, ps_auto, "NN100", mUsrR, EMRSignAuto)
                 End If
 
             End If
@@ -117,7 +117,7 @@ Partial Public Class frmRestraint
                 doctor_chart = DoctorSaupSeek3(RR.Jinchal, RR.Ymd)
 
                 If ps_auto > 0 Then
-                    isDelete = modPsyTheraphy.jyDelete(doctor_chart, RR.Chart, RR.Ymd, ps_auto, "NN100", mUsrR, EMRSignAuto)
+                    Call modPsyTheraphy.jyDelete(doctor_chart, RR.Chart, RR.Ymd, ps_auto, "NN100", mUsrR, EMRSignAuto)
                 End If
 
             End If

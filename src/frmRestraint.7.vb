@@ -185,9 +185,8 @@ Partial Public Class frmRestraint
                     getSignImageHex = Bytes_To_Hex(dt.Rows(0)("rr_rlpsign"))
                 End If
             Case "rrmWriter"
-                ' The writer signature comes from restraintmonitoring rather than restraint,
-                ' matched on rrm_auto with the same auto value.
-                sql &= " rrm_writersign FROM restraintmonitoring WHERE rrm_auto = '" & auto & "' and rrm_dc <> '1' "
+                ' The writer signature comes from the record's first monitoring row.
+                sql &= " rrm_writersign FROM restraintmonitoring WHERE rrm_rrAuto = '" & auto & "' and rrm_dc <> '1' "
                 dt = modCommon.My_SELECT(modCommon.myCon, sql, modCommon.WSREC.DBDir)
                 If dt.Rows.Count <> 0 Then
                     getSignImageHex = Bytes_To_Hex(dt.Rows(0)("rrm_writersign"))
@@ -234,7 +233,7 @@ Partial Public Class frmRestraint
     ''' Enter in column 0 or 1 stamps today's date, the current time and the user, then moves right.
     ''' From column 3 onward it prepares the next row instead.
     ''' </summary>
-    Private Sub sprRecord_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub sprRecord_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles sprRecord.KeyDown
         Dim arow As Integer = 0
         Dim acol As Integer = 0
 
@@ -529,11 +528,11 @@ Partial Public Class frmRestraint
             '간호기록 연동
             If UCase(Strings.Left(WSREC.Setup192, 1)) <> "Y" Then
                 If BaseListR.정신과.모니터링간호기록전송 Then
-                    If CellX(sprRecord.Sheets(0), e.Row, "입력구분").Value = "" Then
+                    If CellX(sprRecord.Sheets(0), iarow, "입력구분").Value = "" Then
                         If BaseListR.정신과.입력구분 = "2" Then
-                            CellX(sprRecord.Sheets(0), e.Row, "입력구분").Value = "2 간호활동"
+                            CellX(sprRecord.Sheets(0), iarow, "입력구분").Value = "2 간호활동"
                         Else
-                            CellX(sprRecord.Sheets(0), e.Row, "입력구분").Value = "1 간호문제"
+                            CellX(sprRecord.Sheets(0), iarow, "입력구분").Value = "1 간호문제"
                         End If
                     End If
                 End If
@@ -581,11 +580,11 @@ Partial Public Class frmRestraint
 
             '간호기록 연동
             If chkAlls.Checked = False Then
-                If CellX(sprRecord.Sheets(0), e.Row, "입력구분").Value = "" Then
+                If CellX(sprRecord.Sheets(0), iarow, "입력구분").Value = "" Then
                     If BaseListR.정신과.입력구분 = "2" Then
-                        CellX(sprRecord.Sheets(0), e.Row, "입력구분").Value = "2 간호활동"
+                        CellX(sprRecord.Sheets(0), iarow, "입력구분").Value = "2 간호활동"
                     Else
-                        CellX(sprRecord.Sheets(0), e.Row, "입력구분").Value = "1 간호문제"
+                        CellX(sprRecord.Sheets(0), iarow, "입력구분").Value = "1 간호문제"
                     End If
                 End If
             Else

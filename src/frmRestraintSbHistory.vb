@@ -88,7 +88,7 @@ Public Class frmRestraintSbHistory
                 Dim FindCode As String = Replace(DD.code, ".", "")
                 DD.code = FindCode
                 If Len(DD.code) > 3 Then
-                    DD.code = Left(DD.code, 3) & "." & Mid(DD.code, 4)
+                    DD.code = Strings.Left(DD.code, 3) & "." & Mid(DD.code, 4)
                 End If
                 If DD.myung = "" Then
                     DD.myung = GetSkMyung(FindCode, DD)
@@ -109,7 +109,7 @@ Public Class frmRestraintSbHistory
             Dim DBNameDir As String = WSREC.JinryoDir & dd.saup
             ' The monthly table comes from the first six digits, e.g. ymd "20190415" gives
             ' "js201904".
-            Dim TableName As String = $"js{Left(dd.ymd, 6)}"
+            Dim TableName As String = $"js{Strings.Left(dd.ymd, 6)}"
             Dim Js As JsModel = DdRepository.GetSkJsModel(DBNameDir, TableName, skCode, dd.saup, dd.chart, dd.yuhyung, dd.ymd)
 
             Return Js.Etc4

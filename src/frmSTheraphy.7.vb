@@ -85,7 +85,7 @@ Partial Public Class frmSTheraphy
         Dim times As New List(Of String)
         For Each t As String In Split(PSTimes, ",")
             t = Replace(t, "_", "")
-            If t <> "" Then times.Add(Get_TimeString(Left(t, 4)) & "~" & Get_TimeString(Mid(t, 5, 4)))
+            If t <> "" Then times.Add(Get_TimeString(Strings.Left(t, 4)) & "~" & Get_TimeString(Mid(t, 5, 4)))
         Next
 
         With sprList.ActiveSheet

@@ -2238,6 +2238,7 @@ Module modPsyTheraphy
             Case "NN023" : Return "Psychodrama Gourp Psychotherapy"
             Case "NN040" : Return "Occupational or Recreation Therapy"
             Case "NN062" : Return "Cognitive Behavioral Therapy-Group"
+            Case "NN090" : Return "Psychiatric Rehabilitation Therapy"
         End Select
 
     End Function

@@ -41,6 +41,8 @@ Namespace cspControls
 
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
             MyBase.OnLeave(e)
+            ' A click on the target closes the panel itself (Target_Click).
+            If _target IsNot Nothing AndAlso _target.RectangleToScreen(_target.ClientRectangle).Contains(Cursor.Position) Then Exit Sub
             Visible = False
         End Sub
     End Class

@@ -20,6 +20,17 @@ Namespace cspModCommon
         Public UseSign As Boolean
     End Class
 
+    ''' <summary>The rows of My_SELECT; it can also be taken as a DataSet holding it.</summary>
+    Public Class SelectResult
+        Inherits DataTable
+
+        Public Shared Widening Operator CType(t As SelectResult) As DataSet
+            Dim ds As New DataSet
+            ds.Tables.Add(t)
+            Return ds
+        End Operator
+    End Class
+
     Partial Public Module modCommon
 
         Public myCon As MySqlConnection
@@ -34,11 +45,11 @@ Namespace cspModCommon
             End If
         End Sub
 
-        Public Function My_SELECT(con As MySqlConnection, sql As String, Optional db As String = "") As DataTable
+        Public Function My_SELECT(con As MySqlConnection, sql As String, Optional db As String = "") As SelectResult
             UseDb(con, db)
-            Dim dt As New DataTable
+            Dim dt As New SelectResult
             Using da As New MySqlDataAdapter(sql, con)
-                da.Fill(dt)
+                da.Fill(CType(dt, DataTable))
             End Using
             Return dt
         End Function
@@ -90,7 +101,7 @@ Namespace cspModCommon
 
         Private Sub MapType(ParamArray types() As Type)
             For Each t In types
-                If mappedTypes.Add(t) AndAlso Not t.IsPrimitive AndAlso t IsNot GetType(String) Then
+                If mappedTypes.Add(t) AndAlso Not t.IsValueType AndAlso Not t.IsArray AndAlso t IsNot GetType(String) Then
                     SqlMapper.SetTypeMap(t, New PrefixTypeMap(t))
                 End If
             Next
@@ -137,26 +148,20 @@ Namespace cspModCommon
         End Function
 
         Public Function TableExists(db As String, name As String) As Boolean
-            Using cmd As New MySqlCommand("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = @db AND table_name = @name", myCon)
-                cmd.Parameters.AddWithValue("@db", If(db = "", WSREC.DBDir, db))
-                cmd.Parameters.AddWithValue("@name", name)
-                If myCon.State <> ConnectionState.Open Then myCon.Open()
-                Return Convert.ToInt64(cmd.ExecuteScalar()) > 0
-            End Using
+            Return TableIn(myCon, db, name)
+        End Function
+
+        Private Function TableIn(con As MySqlConnection, db As String, name As String) As Boolean
+            Dim sql = "SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = @db AND table_name = @name"
+            Return DpQueryFirst(Of Long)(con, sql, New With {.db = If(db = "", WSREC.DBDir, db), name}, "") > 0
         End Function
 
         ''' <summary>True when the table is there (or was created because create is True).</summary>
         Public Function TableExist(con As MySqlConnection, template As String, db As String, name As String, create As Boolean) As Boolean
-            Dim saved = myCon
-            myCon = con
-            Try
-                If TableExists(db, name) Then Return True
-                If Not create Then Return False
-                TableCreate(con, template, db, name)
-                Return TableExists(db, name)
-            Finally
-                myCon = saved
-            End Try
+            If TableIn(con, db, name) Then Return True
+            If Not create Then Return False
+            TableCreate(con, template, db, name)
+            Return TableIn(con, db, name)
         End Function
 
         ''' <summary>Creates a missing table from its CREATE TABLE block in schema.sql.</summary>
@@ -231,19 +236,20 @@ Namespace cspModCommon
             Return Val(value & "")
         End Function
 
-        ''' <summary>Turns the box's word-wrapped lines into hard line breaks.</summary>
+        ''' <summary>Breaks the box's text into hard lines at the words that would wrap at its width.</summary>
         Public Sub Text_Return(box As TextBoxBase)
             Dim lines As New List(Of String)
-            Dim text = box.Text.Replace(vbCrLf, vbLf)
-            Dim i = 0
-            Dim start = box.GetFirstCharIndexFromLine(0)
-            Do While start >= 0 AndAlso start < text.Length
-                i += 1
-                Dim nxt = box.GetFirstCharIndexFromLine(i)
-                Dim stop_ = If(nxt < 0 OrElse nxt > text.Length, text.Length, nxt)
-                lines.Add(text.Substring(start, stop_ - start).TrimEnd(ChrW(10), ChrW(13)))
-                start = nxt
-            Loop
+            For Each para In box.Text.Replace(vbCrLf, vbLf).Split(ChrW(10))
+                Dim cur = ""
+                For Each word In Regex.Split(para, "(?<= )")
+                    If cur <> "" AndAlso TextRenderer.MeasureText(cur & word.TrimEnd(), box.Font).Width > box.ClientSize.Width Then
+                        lines.Add(cur.TrimEnd())
+                        cur = ""
+                    End If
+                    cur &= word
+                Next
+                lines.Add(cur.TrimEnd())
+            Next
             box.Text = String.Join(vbCrLf, lines)
         End Sub
 

@@ -129,16 +129,20 @@ Namespace cspModCommon
         Public Function SendMessage(ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
             Dim tb = TryCast(Control.FromHandle(hWnd), TextBoxBase)
             If tb Is Nothing OrElse wMsg <> EM_FMTLINES OrElse wParam = 0 Then Return 0
-            Dim text = tb.Text
+            Dim width = tb.ClientSize.Width - 4
             Dim sb As New StringBuilder
-            Dim lineCount = tb.GetLineFromCharIndex(text.Length) + 1
-            For ln As Integer = 0 To lineCount - 1
-                Dim s = tb.GetFirstCharIndexFromLine(ln)
-                Dim e = If(ln + 1 < lineCount, tb.GetFirstCharIndexFromLine(ln + 1), text.Length)
-                If s < 0 Then Exit For
-                Dim part = text.Substring(s, e - s)
-                sb.Append(part)
-                If ln + 1 < lineCount AndAlso Not part.EndsWith(vbLf) Then sb.Append(vbCr & vbCr & vbLf)
+            Dim lines = tb.Text.Replace(vbCrLf, vbLf).Split(ChrW(10))
+            For i As Integer = 0 To lines.Length - 1
+                Dim cur = ""
+                For Each m As RegularExpressions.Match In RegularExpressions.Regex.Matches(lines(i), "\S+\s*|\s+")
+                    If cur <> "" AndAlso TextRenderer.MeasureText(cur & m.Value.TrimEnd(), tb.Font).Width > width Then
+                        sb.Append(cur).Append(vbCr & vbCr & vbLf)
+                        cur = ""
+                    End If
+                    cur &= m.Value
+                Next
+                sb.Append(cur)
+                If i < lines.Length - 1 Then sb.Append(vbCrLf)
             Next
             tb.Text = sb.ToString()
             Return 1

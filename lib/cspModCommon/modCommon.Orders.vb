@@ -128,9 +128,11 @@ Namespace cspModCommon
             Return CInt(DpQuery(Of Long)(myCon, sql, New With {Saup, jrAuto}, JinryoDir & Saup).FirstOrDefault())
         End Function
 
-        Private Function InsertOrder(db As String, tbl As String, Jr As jrRecord, Jy As jyRecord, Dup As Integer, oAuto As Double,
-                                     EMRSignAuto As String, EMRDocSignAuto As String, UserID As String, Etc As String) As Double
-            Dim sql = $" INSERT INTO {tbl} ( jy_saup, jy_weibgu, jy_chart, jy_yuhyung, jy_jinchal, jy_ymd, jy_dup, jy_jrauto, jy_oauto,
+        ''' <summary>Writes the order row (jy) of the visit and returns its jy_auto; oAuto is the order it derives from (0 = none).</summary>
+        Public Function jyTableInsert(JinryoDir As String, Jr As jrRecord, Jy As jyRecord, jyTbl As String, PJinchal As String,
+                                      EMRSignAuto As String, EMRDocSignAuto As String, UserID As String, oAuto As Double,
+                                      Hanbang As Boolean, Etc As String) As Double
+            Dim sql = $" INSERT INTO {jyTbl} ( jy_saup, jy_weibgu, jy_chart, jy_yuhyung, jy_jinchal, jy_ymd, jy_dup, jy_jrauto, jy_oauto,
                  jy_milto, jy_ordernumber, jy_yscode, jy_myung, jy_hcode, jy_mcode, jy_ilto, jy_haesu, jy_yongbup, jy_chamgo,
                  jy_jy10, jy_jy11, jy_etc1, jy_dc, jy_indate, jy_username, jy_insign, jy_docuser, jy_docdate, jy_doccert, jy_docsign )
                  VALUES ( @Saup, @Weibgu, @Chart, @Yuhyung, @Jinchal, @Ymd, @Dup, @jrAuto, @oAuto,
@@ -139,19 +141,12 @@ Namespace cspModCommon
                  SELECT LAST_INSERT_ID(); "
             Dim p = New With {
                 .Saup = Nz(Jr.Saup), .Weibgu = Nz(Jr.Weibgu), .Chart = Nz(Jr.Chart), .Yuhyung = Nz(Jr.Yuhyung), .Jinchal = Nz(Jr.Jinchal),
-                .Ymd = Nz(Jr.Ymd), Dup, .jrAuto = Val(Nz(Jr.Auto)), oAuto, .mIlTo = Val(Nz(Jy.mIlTo)), .orderNumber = Nz(Jy.orderNumber),
+                .Ymd = Nz(Jr.Ymd), .Dup = Jy.Dup, .jrAuto = Val(Nz(Jr.Auto)), oAuto, .mIlTo = Val(Nz(Jy.mIlTo)), .orderNumber = Nz(Jy.orderNumber),
                 .ysCode = Nz(Jy.ysCode), .Myung = Nz(Jy.Myung), .hCode = Nz(Jy.hCode), .mCode = Nz(Jy.mCode), .ilTo = Nz(Jy.ilTo),
                 .Haesu = Nz(Jy.Haesu), .Yongbup = Nz(Jy.Yongbup), .Chamgo = Nz(Jy.Chamgo), .Jy10 = Nz(Jy.Jy10), .Jy11 = Nz(Jy.Jy11),
                 .Etc = Nz(Etc), .UserID = Nz(UserID), .Insign = Nz(EMRSignAuto), .docUser = Nz(Jy.docUser), .docDate = Nz(Jy.docDate),
                 .docCert = Nz(Jy.docCert), .Docsign = If(Nz(Jy.docUser) <> "", Nz(EMRDocSignAuto), "")}
-            Return DpQuery(Of Long)(myCon, sql, p, db).FirstOrDefault()
-        End Function
-
-        ''' <summary>Writes the order row (jy) of the visit and returns its jy_auto.</summary>
-        Public Function jyTableInsert(JinryoDir As String, Jr As jrRecord, Jy As jyRecord, jyTbl As String, PJinchal As String,
-                                      EMRSignAuto As String, EMRDocSignAuto As String, UserID As String, oAuto As Double,
-                                      Hanbang As Boolean, Etc As String) As Double
-            Return InsertOrder(JinryoDir & Jr.Saup, jyTbl, Jr, Jy, CInt(Val(Nz(Jy.Dup))), oAuto, EMRSignAuto, EMRDocSignAuto, UserID, Etc)
+            Return DpQuery(Of Long)(myCon, sql, p, JinryoDir & Jr.Saup).FirstOrDefault()
         End Function
 
         ''' <summary>Writes the per-order instruction row (ji) of the order Jy, linked by jy_oauto = Jy.Auto.</summary>

@@ -178,7 +178,35 @@ Namespace cspModels.Cs2002
 
 End Namespace
 
+Namespace cspModels
+
+    ''' <summary>A psysingletherapy row as listed for batch signing.</summary>
+    Public Class PsySingleTherapyModel
+        Inherits Cs2002.psysingletherapy
+    End Class
+
+End Namespace
+
 Namespace cspModels.Jinryo
+
+    ''' <summary>jy{yyyyMM} row: an order (fee line) of a visit.</summary>
+    Public Class TreatmentRecord
+        Public Property Auto As Integer
+        Public Property Dup As Integer
+        Public Property Saup As String
+        Public Property Weibgu As String
+        Public Property Chart As String
+        Public Property Yuhyung As String
+        Public Property Jinchal As String
+        Public Property Ymd As String
+        Public Property Yscode As String
+        Public Property Myung As String
+        Public Property Dc As String
+        Public Property Dcdate As String
+        Public Property Dcuser As String
+        Public Property Insign As Byte()
+        Public Property Dcsign As Byte()
+    End Class
 
     ''' <summary>jr{yyyyMM} row: a visit.</summary>
     Public Class Jr

@@ -3,18 +3,18 @@ Namespace cspVarSetup
     Public Class clsVarSetup
 
         ''' <summary>The signed-in user and the rights from the member table.</summary>
-        Public Structure userRecord
-            Dim ID As String
-            Dim Name As String
-            Dim Jinchal As String
-            Dim Bu As String
-            Dim aSelect As String
-            Dim aInsert As String
-            Dim aDelete As String
-            Dim aPrint As String
-            Dim certYes As Boolean
-            Dim certIndex As Integer
-        End Structure
+        Public Class userRecord
+            Public ID As String
+            Public Name As String
+            Public Jinchal As String
+            Public Bu As String
+            Public aSelect As String
+            Public aInsert As String
+            Public aDelete As String
+            Public aPrint As String
+            Public certYes As Boolean
+            Public certIndex As Integer
+        End Class
 
     End Class
 

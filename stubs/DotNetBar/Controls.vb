@@ -10,6 +10,10 @@ Namespace DevComponents.DotNetBar.Controls
         Public ReadOnly Property BackgroundStyle As New ElementStyle
         Public Property Style As eDotNetBarStyle
 
+        Public Sub New()
+            BackColor = Color.Transparent
+        End Sub
+
         Public Property CheckBoxStyle As eCheckBoxStyle
             Get
                 Return boxStyle
@@ -78,10 +82,10 @@ Namespace DevComponents.DotNetBar.Controls
         Public Property PreventEnterBeep As Boolean
         Public Property DisabledBackColor As Color
 
-        ' With PreventEnterBeep, Enter is consumed after the KeyPress handlers have seen it.
+        ' With PreventEnterBeep, Enter in a one-line box is consumed after the KeyPress handlers have seen it.
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
-            If PreventEnterBeep AndAlso e.KeyChar = ChrW(Keys.Enter) Then e.Handled = True
+            If PreventEnterBeep AndAlso Not Multiline AndAlso e.KeyChar = ChrW(Keys.Enter) Then e.Handled = True
         End Sub
     End Class
 

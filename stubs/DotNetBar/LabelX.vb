@@ -14,6 +14,7 @@ Namespace DevComponents.DotNetBar
         Public Property WordWrap As Boolean
 
         Public Sub New()
+            BackColor = Color.Transparent
             TextAlign = ContentAlignment.MiddleLeft
         End Sub
 

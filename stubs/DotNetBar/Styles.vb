@@ -96,7 +96,7 @@ Namespace DevComponents.DotNetBar
             Dim c1 = BackColor1.Value, c2 = BackColor2.Value
             If c1.IsEmpty Then c1 = c.BackColor
             If c2.IsEmpty Then c2 = c1
-            Using b As New LinearGradientBrush(r, c1, c2, GradientAngle)
+            Using b As New LinearGradientBrush(r, c1, c2, If(GradientAngle = 90, LinearGradientMode.Vertical, LinearGradientMode.Horizontal))
                 g.FillRectangle(b, r)
             End Using
             If Border <> eBorderType.None Then
