@@ -549,7 +549,9 @@ CREATE TABLE IF NOT EXISTS `wj` (
   wj_suname VARCHAR(100) DEFAULT '',
   wj_jumin VARCHAR(100) DEFAULT '',
   wj_birthday VARCHAR(100) DEFAULT '',
-  wj_sex VARCHAR(100) DEFAULT ''
+  wj_sex VARCHAR(100) DEFAULT '',
+  wj_tel VARCHAR(100) DEFAULT '',
+  wj_juso VARCHAR(200) DEFAULT ''
 );
 
 -- insurance history

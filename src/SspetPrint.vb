@@ -84,9 +84,9 @@ Public Class SspetPrint
     Private Sub SetSign(kind As String, id As String)
         Dim info = MemberData.GetModel(id, "*", Nothing)
         ' A member with no stored signature bytes gets a Nothing image.
-        Dim signImg = BytesToImage(info.sign)
+        Dim signImg = BytesToImage(info?.sign)
 
-        _editor.SetValue($"v{kind}", info.name)
+        _editor.SetValue($"v{kind}", info?.name)
         _editor.SetValue($"v{kind}Sign", signImg)
     End Sub
 

@@ -476,6 +476,12 @@ Public Class PsyEmerTreatController
         End Get
     End Property
 
+    Friend ReadOnly Property MUsrR As cspVarSetup.clsVarSetup.userRecord
+        Get
+            Return _mUsrR
+        End Get
+    End Property
+
     Friend Sub LoadDataByAuto(Auto As Double)
         _view.SetChartInfo(_info)
         Dim formModel = SsPetRepository.GetModelByAuto(Auto)

@@ -29,15 +29,15 @@ Public Class frmPsyList
 
     Friend Sub ListLoad()
         Dim kind As String = If(optSingle.Checked, "1", If(optGroup.Checked, "2", ""))
-        Dim sql As String = " SELECT '1' kind, ps_auto auto, ps_ymd ymd, ps_stime stime, ps_etime etime, ps_gubun gubun, ps_chart chart, ps_suname suname, " &
+        Dim sql As String = " SELECT '1' kind, ps_ymd ymd, ps_stime stime, ps_etime etime, ps_gubun gubun, ps_chart chart, ps_suname suname, " &
                             " CONCAT(ps_sex, '/', ps_age) sexage, ps_weibgu weibgu, ps_jinchal jinchal, ps_bscode bscode, 1 persons " &
                             " FROM psysingletherapy WHERE ps_pgauto = 0 AND ps_cancel <> '1' AND ps_ymd BETWEEN @Symd AND @Eymd AND @Kind IN ('', '1') " &
                             " UNION ALL " &
-                            " SELECT '2', pg_auto, pg_ymd, pg_stime, pg_etime, pg_gubun, '', IF(pg_theme = '', pg_groupname, pg_theme), '', '1', pg_jinchal, '', " &
+                            " SELECT '2', pg_ymd, pg_stime, pg_etime, pg_gubun, '', IF(IFNULL(pg_theme, '') = '', pg_groupname, pg_theme), '', '1', pg_jinchal, '', " &
                             " (SELECT COUNT(*) FROM psysingletherapy WHERE ps_pgauto = pg_auto AND ps_cancel <> '1') " &
                             " FROM psygrouptherapy WHERE pg_cancel <> '1' AND pg_ymd BETWEEN @Symd AND @Eymd AND @Kind IN ('', '2') " &
                             " ORDER BY ymd, stime, gubun "
-        Dim rows = DpQuery(Of Object)(myCon, sql, New With {.Symd = Format(dtpSYmd.Value, "yyyyMMdd"), .Eymd = Format(dtpEYmd.Value, "yyyyMMdd"), kind}, WSREC.DBDir)
+        Dim rows = DpQuery(Of Object)(myCon, sql, New With {.Symd = Format(dtpSYmd.Value, "yyyyMMdd"), .Eymd = Format(dtpEYmd.Value, "yyyyMMdd"), .Kind = kind}, WSREC.DBDir)
         Dim sv = sprList.Sheets(0)
         sv.RowCount = rows.Count
         For i As Integer = 0 To rows.Count - 1

@@ -9,7 +9,7 @@ Public Class frmRestRaintASRelease
         ' 24-hour digits, so 3:28 PM becomes "1528".
         RTime = Me.dtpRlTime.Value.ToString("HHmm")
 
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
@@ -17,7 +17,7 @@ Public Class frmRestRaintASRelease
         RYmd = ""
         RTime = ""
 
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub frmRestRaintASRelease_Load(sender As Object, e As EventArgs) Handles MyBase.Load

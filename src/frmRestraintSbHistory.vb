@@ -197,15 +197,15 @@ Public Class frmRestraintSbHistory
     End Sub
 
     Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub sprSB_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprSB.CellDoubleClick
         With Sv
-            ' Myung must be set before Dispose so the caller can read it. Closing with Exit leaves
+            ' Myung must be set before Close so the caller can read it. Closing with Exit leaves
             ' Myung unchanged.
             Myung = CStr(CellX(Sv, e.Row, "상병명칭").Value)
         End With
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class

@@ -61,7 +61,7 @@ Partial Public Class frmSTheraphy
 
         ' With several rows selected, every row selected in the active column is deleted.
         ' Otherwise only the active row is deleted.
-        If sp.SelectionCount > 1 OrElse IsBlockedSpread(sprList2, sprList.ActiveSheetIndex) Then
+        If sp.SelectionCount > 1 OrElse IsBlockedSpread(sprList2, sprList2.ActiveSheetIndex) Then
             '선택된 행삭제
             For i As Integer = 0 To sp.RowCount - 1
                 If sp.IsSelected(i, sp.ActiveColumnIndex) Then

@@ -284,9 +284,8 @@ Partial Public Class frmSTheraphy
                         Case "NN004" : XDays.Add("Ⅳ")
                         Case "NN005" : XDays.Add("Ⅴ")
                     End Select
-                    ' The flag is overwritten on every code, so only the last code in the sorted
-                    ' list decides the highlight.
-                    ckFlag = (UCase(Work) = SelectedPsy.Gubun)
+                    ' Any code of the day that matches the form's kind turns the highlight on.
+                    ckFlag = ckFlag OrElse (UCase(Work) = SelectedPsy.Gubun)
                     Gubuns.Add(Get_psyName(Work))
                 Next
                 Dim BackColor As Color = If(ckFlag = False, Nothing, Color.FromArgb(180, 255, 150))

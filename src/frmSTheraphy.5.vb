@@ -15,6 +15,7 @@ Partial Public Class frmSTheraphy
         Dim dt As DataTable
         Dim sPsyR As New psySingleRecord
         Clear(True)
+        NewYmd = ""
         If Weibgu = "2" Then
             SQL = " SELECT wj_chart, wj_suname, wj_sex, wj_birthday, " &
                   "(SELECT bh_yuhyung FROM bh WHERE bh_chart = wj_chart AND bh_chymd <= '" & Ymd & "' ORDER BY bh_chymd DESC LIMIT 1) yuhyung " &
@@ -303,7 +304,7 @@ Partial Public Class frmSTheraphy
         SS = sprHistory.ActiveSheet
         If e.NewTop >= e.OldTop AndAlso Not keyWordSBool Then
             Dim ww = sprHistory.GetViewportBottomRow(0)
-            If ww = SS.RowCount Then
+            If ww = SS.RowCount - 1 Then
                 HistoryLoad(New psySingleRecord)
             End If
         End If
@@ -430,8 +431,7 @@ Partial Public Class frmSTheraphy
         If psSingle.Gubun = "" Then
             If sprChart.Sheets(0).RowCount < 1 Then Return Nothing
             For j As Integer = 0 To sprChart.Sheets(0).RowCount - 1
-                If CellX(sprList.Sheets(0), sprList.Sheets(0).ActiveRowIndex, "차트번호").Value =
-                               CellX(sprChart.Sheets(0), j, "차트번호").Value Then
+                If j = sprChart.Sheets(0).ActiveRowIndex Then
                     psSingle = CellX(sprChart.Sheets(0), j, 0).Tag
                     If psSingle.Gubun = "" Then 'For Data Error Check
                         Return Nothing

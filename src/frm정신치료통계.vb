@@ -30,10 +30,11 @@ Public Class frm정신치료통계
             months.Add(Format(m, "yyyyMM"))
             m = m.AddMonths(1)
         Loop
+        Dim last As Integer = months.Count + 2
 
         Dim sv = sprStat.Sheets(0)
         sv.RowCount = 0
-        sv.ColumnCount = months.Count + 3
+        sv.ColumnCount = last + 1
         sv.Columns(0).Label = "치료명" : sv.Columns(0).Width = 200
         sv.Columns(1).Label = "치료자" : sv.Columns(1).Width = 70
         sv.Columns(1).Visible = chkJinchal.Checked
@@ -41,7 +42,7 @@ Public Class frm정신치료통계
             sv.Columns(i + 2).Label = Format(Val(months(i)), "0000-00")
             sv.Columns(i + 2).Width = 64
         Next
-        sv.Columns(months.Count + 2).Label = "합계" : sv.Columns(months.Count + 2).Width = 64
+        sv.Columns(last).Label = "합계" : sv.Columns(last).Width = 64
 
         Dim key As String = Nothing
         Dim r As Integer = -1
@@ -57,19 +58,19 @@ Public Class frm정신치료통계
             sv.Cells(r, months.IndexOf(d("ym") & "") + 2).Value = CInt(d("cnt"))
         Next
 
-        ' Row and column totals; an empty period shows only the total row of zeros.
+        ' Row totals, then the total row; an empty period shows only the total row of zeros.
+        For i As Integer = 0 To sv.RowCount - 1
+            Dim rowSum As Integer = 0
+            For c As Integer = 2 To last - 1
+                rowSum += Val(sv.Cells(i, c).Value & "")
+            Next
+            sv.Cells(i, last).Value = rowSum
+        Next
         sv.RowCount += 1
         sv.Cells(sv.RowCount - 1, 0).Value = "합계"
-        For c As Integer = 2 To months.Count + 2
+        For c As Integer = 2 To last
             Dim sum As Integer = 0
             For i As Integer = 0 To sv.RowCount - 2
-                If c = months.Count + 2 Then
-                    Dim rowSum As Integer = 0
-                    For k As Integer = 2 To months.Count + 1
-                        rowSum += Val(sv.Cells(i, k).Value & "")
-                    Next
-                    sv.Cells(i, c).Value = rowSum
-                End If
                 sum += Val(sv.Cells(i, c).Value & "")
             Next
             sv.Cells(sv.RowCount - 1, c).Value = sum

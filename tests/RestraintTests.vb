@@ -61,6 +61,7 @@ Public Class RestraintTests
     End Function
 
     Private Shared Sub OpenHistory(f As frmRestraint, row As Integer)
+        f.sprHistory.Sheets(0).SetActiveCell(row, 0)
         Run(f, "sprHistory_CellDoubleClick", f.sprHistory, Click(f.sprHistory, row))
     End Sub
 
@@ -71,11 +72,11 @@ Public Class RestraintTests
         Assert.Equal("00000101", f.txtChart.Text)
         Assert.Equal("이간호", f.txtEfperformer.Text)
         f.cmbcondition.SelectedIndex = 1
-        f.cmbListSearch.Text = "20 2스테이션"
+        f.cmbListSearch.SelectedIndex = f.cmbListSearch.FindStringExact("20 2스테이션")
         Assert.Equal(1, f.sprList.Sheets(0).RowCount)
         Assert.Equal("00000102", CellX(f.sprList.Sheets(0), 0, "차트번호").Text)
         f.cmbcondition.SelectedIndex = 2
-        f.cmbListSearch.Text = "101 101병동"
+        f.cmbListSearch.SelectedIndex = f.cmbListSearch.FindStringExact("101 101병동")
         Assert.Equal("00000101", CellX(f.sprList.Sheets(0), 0, "차트번호").Text)
         Assert.Equal(1, f.sprList.Sheets(0).RowCount)
     End Sub
@@ -134,6 +135,7 @@ Public Class RestraintTests
         Assert.Equal("양극성 정동장애", TestDb.Scalar("SELECT rr_diagnosis FROM restraint WHERE rr_auto = @p0", auto))
         Assert.Equal("수분 섭취", TestDb.Scalar("SELECT GROUP_CONCAT(rrm_sayu) FROM restraintmonitoring WHERE rrm_rrauto = @p0 AND rrm_dc = '0'", auto))
         Assert.Equal("1", TestDb.Scalar("SELECT ns_dc FROM ns WHERE ns_time = '0940'"))
+        Assert.Equal(1L, TestDb.Scalar("SELECT COUNT(*) FROM ns WHERE ns_dc = '0'"))
     End Sub
 
     <Fact>
@@ -171,7 +173,7 @@ Public Class RestraintTests
 
     <Fact>
     Public Sub Reopen_RecordWithoutRestraintPoint()
-        TestDb.Exec("INSERT INTO restraint (rr_chart, rr_suname, rr_weibgu, rr_ibymd, rr_ymd, rr_time, rr_field1, rr_field4, rr_diagnosis, rr_dc) VALUES ('00000101', '홍길동', '1', '20261201', '20261215', '100000', '1', '', '격리만', '0')")
+        TestDb.Exec("INSERT INTO restraint (rr_chart, rr_suname, rr_weibgu, rr_ibymd, rr_ymd, rr_time, rr_efymd, rr_eftime, rr_extension, rr_field1, rr_field4, rr_diagnosis, rr_dc) VALUES ('00000101', '홍길동', '1', '20261201', '20261215', '100000', '20261215', '0930', '0', '1', '', '격리만', '0')")
         Dim f = Open()
         OpenHistory(f, 0)
         Assert.Equal("격리만", f.txtDiagnosis.Text)
@@ -190,7 +192,6 @@ Public Class RestraintTests
         Assert.False(sv.Rows(0).Visible)
         Assert.Equal(500, sv.RowCount)
 
-        TestDb.Exec("CREATE TABLE IF NOT EXISTS restraintmsayu (rrms_code VARCHAR(4), rrms_sayu TEXT)")
         TestDb.Exec("INSERT INTO restraintmsayu VALUES ('0001','가'), ('0002','나'), ('0003','다'), ('0004','라')")
         f.swbSayuM.Value = True
         CellX(sv, 1, "사유").Value = "기존" : CellX(sv, 1, "입력구분").Value = "2 간호활동"
@@ -252,7 +253,7 @@ Public Class RestraintTests
         f.EMRSignImage = New Bitmap(4, 4)
         Dim auto = SaveNew(f)
         Dim dt = My_SELECT(myCon, "SELECT * FROM restraint", WSREC.DBDir)
-        Assert.Equal(dt.Rows(0)("rr_age"), New clsPsyTheraphy().psyRDataReadFromDR(dt.Rows(0)).Age)
+        Assert.Equal("46", CStr(New clsPsyTheraphy().psyRDataReadFromDR(dt.Rows(0)).Age))
         Assert.NotEqual("", Run(f, "PrintSign", "rrmWriter", CStr(auto)) & "")
     End Sub
 End Class

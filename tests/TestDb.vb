@@ -60,9 +60,7 @@ Public Module TestDb
             If Not f.GetType.Name.Contains("MessageBox") Then Continue For
             Dim txt = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Messages.Add(If(txt IsNot Nothing, CStr(txt.GetValue(f)), f.Text))
-            Dim buttons = f.Controls.OfType(Of Button)().ToList()
-            Dim b = If(buttons.FirstOrDefault(Function(x) x.DialogResult = Answer), buttons.FirstOrDefault())
-            If b IsNot Nothing Then b.PerformClick() Else f.Close()
+            f.DialogResult = Answer
         Next
     End Sub
 End Module

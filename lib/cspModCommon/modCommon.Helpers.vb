@@ -175,6 +175,11 @@ Namespace cspModCommon
             Next
         End Sub
 
+        ''' <summary>The hospital's logo for a print header (Nothing when none is stored).</summary>
+        Public Sub LogoSearch(ByRef logo As Image)
+            logo = SetupData.GetLogoImage("01")
+        End Sub
+
     End Module
 
     ''' <summary>Setup switches kept in the baselist table (section, name, value).</summary>

@@ -3,6 +3,13 @@ Namespace DevComponents.DotNetBar
 
     Public Class PanelEx
         Inherits Panel
+        Implements System.ComponentModel.ISupportInitialize
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Public ReadOnly Property Style As New ItemStyle
         Public Property CanvasColor As Color

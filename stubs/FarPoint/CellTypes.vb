@@ -19,18 +19,25 @@ Namespace FarPoint.Win.Spread.CellType
     Public Class RichTextCellType
         Inherits BaseCellType
         Public Property [ReadOnly] As Boolean
+        Private Shared ReadOnly Plain As New Dictionary(Of String, String)
 
+        ''' <summary>The plain text of an RTF value (remembered, since painting asks often).</summary>
         Public Overrides Function Format(value As Object) As String
             Dim s = MyBase.Format(value)
             If Not s.StartsWith("{\rtf") Then Return s
+            Dim text As String = Nothing
+            If Plain.TryGetValue(s, text) Then Return text
             Try
                 Using box As New RichTextBox()
                     box.Rtf = s
-                    Return box.Text
+                    text = box.Text
                 End Using
             Catch ex As Exception
-                Return s
+                text = s
             End Try
+            If Plain.Count > 5000 Then Plain.Clear()
+            Plain(s) = text
+            Return text
         End Function
     End Class
 

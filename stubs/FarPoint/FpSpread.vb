@@ -235,7 +235,8 @@ Namespace FarPoint.Win.Spread
             Return New RectangleF(x, y, w, h)
         End Function
 
-        ''' <summary>Which cell is at a point: area 0 data, 1 column header, 2 row header, 3 corner, 4 tab strip, -1 none.</summary>
+        ''' <summary>Which cell is at a point: area 0 data, 1 column header (row = header row), 2 row header
+        ''' (column = header column), 3 corner, 4 tab strip, -1 none.</summary>
         Private Function HitTest(pt As Point, ByRef row As Integer, ByRef col As Integer) As Integer
             row = -1
             col = -1
@@ -261,8 +262,24 @@ Namespace FarPoint.Win.Spread
                     If pt.Y < y Then row = r : Exit For
                 Next
             End If
-            If pt.Y < area.Y + hh Then Return If(pt.X < area.X + hw, 3, If(col >= 0, 1, -1))
-            If pt.X < area.X + hw Then Return If(row >= 0, 2, -1)
+            If pt.Y < area.Y + hh Then
+                If pt.X < area.X + hw OrElse col < 0 Then Return If(pt.X < area.X + hw, 3, -1)
+                y = area.Y
+                For hr = 0 To sv.ColumnHeader.RowCount - 1
+                    y += sv.ColumnHeader.Rows.SizeOf(hr)
+                    If pt.Y < y Then row = hr : Exit For
+                Next
+                Return 1
+            End If
+            If pt.X < area.X + hw Then
+                If row < 0 Then Return -1
+                x = area.X
+                For hc = 0 To sv.RowHeader.ColumnCount - 1
+                    x += sv.RowHeader.Columns.SizeOf(hc)
+                    If pt.X < x Then col = hc : Exit For
+                Next
+                Return 2
+            End If
             If row < 0 OrElse col < 0 Then Return -1
             Dim span = sv.GetSpanCell(row, col)
             If span IsNot Nothing Then
@@ -459,6 +476,11 @@ Namespace FarPoint.Win.Spread
             g.DrawRectangle(pen, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
         End Sub
 
+        ''' <summary>The indexes of the sheets that get a tab (the visible ones).</summary>
+        Private Function VisibleTabs() As List(Of Integer)
+            Return Enumerable.Range(0, Sheets.Count).Where(Function(i) Sheets(i).Visible).ToList()
+        End Function
+
         Private Function TabRect(i As Integer) As Rectangle
             Dim b = If(_borderStyle = BorderStyle.None, 0, 1)
             Return New Rectangle(b + 2 + i * 60, Height - b - TabHeight, 60, TabHeight - 2)
@@ -469,8 +491,10 @@ Namespace FarPoint.Win.Spread
             Using back As New SolidBrush(Color.FromArgb(240, 240, 240))
                 g.FillRectangle(back, b, Height - b - TabHeight, Width - 2 * b, TabHeight)
             End Using
-            For i = 0 To Sheets.Count - 1
-                Dim r = TabRect(i)
+            Dim tabs = VisibleTabs()
+            For t = 0 To tabs.Count - 1
+                Dim i = tabs(t)
+                Dim r = TabRect(t)
                 g.FillRectangle(If(i = ActiveSheetIndex, Brushes.White, Brushes.Gainsboro), r)
                 g.DrawRectangle(Pens.Gray, r)
                 TextRenderer.DrawText(g, Sheets(i).SheetName, Font, r, If(i = ActiveSheetIndex, Color.FromArgb(33, 115, 70), Color.Black),
@@ -496,8 +520,9 @@ Namespace FarPoint.Win.Spread
             Dim row, col As Integer
             Dim hit = HitTest(e.Location, row, col)
             If hit = 4 Then
-                For i = 0 To Sheets.Count - 1
-                    If TabRect(i).Contains(e.Location) Then ActiveSheetIndex = i
+                Dim tabs = VisibleTabs()
+                For i = 0 To tabs.Count - 1
+                    If TabRect(i).Contains(e.Location) Then ActiveSheetIndex = tabs(i)
                 Next
                 Return
             End If

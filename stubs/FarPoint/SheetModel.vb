@@ -57,7 +57,7 @@ Namespace FarPoint.Win.Spread
         Public Cells As New Dictionary(Of Integer, StyleData)
 
         Public Function CopyDefault() As LineInfo
-            Return New LineInfo With {.Size = Size, .Visible = Visible, .Resizable = Resizable}
+            Return New LineInfo With {.Visible = Visible, .Resizable = Resizable}
         End Function
     End Class
 
@@ -211,26 +211,6 @@ Namespace FarPoint.Win.Spread
         End Property
 
         Public Property VisualStyles As FarPoint.Win.VisualStyles
-
-        Public Property RowSpan As Integer
-            Get
-                Dim s = Sheet.GetSpanCell(Row, Column)
-                Return If(s Is Nothing, 1, s.RowCount)
-            End Get
-            Set(v As Integer)
-                Sheet.AddSpanCell(Row, Column, v, ColumnSpan)
-            End Set
-        End Property
-
-        Public Property ColumnSpan As Integer
-            Get
-                Dim s = Sheet.GetSpanCell(Row, Column)
-                Return If(s Is Nothing, 1, s.ColumnCount)
-            End Get
-            Set(v As Integer)
-                Sheet.AddSpanCell(Row, Column, RowSpan, v)
-            End Set
-        End Property
     End Class
 
     Public Class Cells
@@ -780,6 +760,13 @@ Namespace FarPoint.Win.Spread
     ''' <summary>A sheet of the spread: the model the control paints, edits and prints.</summary>
     Public Class SheetView
         Inherits System.ComponentModel.Component
+        Implements System.ComponentModel.ISupportInitialize
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Friend Owner As FpSpread
         Private _rows As Rows
@@ -895,7 +882,7 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(v As Boolean)
                 _visible = v
-                Changed()
+                If Owner IsNot Nothing Then Owner.SheetsChanged()
             End Set
         End Property
 
@@ -1027,18 +1014,6 @@ Namespace FarPoint.Win.Spread
         Public Function GetText(row As Integer, column As Integer) As String
             Return FormatCell(CellArea.Data, row, column)
         End Function
-
-        Public Sub SetText(row As Integer, column As Integer, value As String)
-            Cells(row, column).Text = value
-        End Sub
-
-        Public Function GetValue(row As Integer, column As Integer) As Object
-            Return Cells(row, column).Value
-        End Function
-
-        Public Sub SetValue(row As Integer, column As Integer, value As Object)
-            Cells(row, column).Value = value
-        End Sub
 
         ''' <summary>The first data cell after startCell (row by row) whose Tag equals tag.</summary>
         Public Function GetCellFromTag(startCell As Cell, tag As Object) As Cell

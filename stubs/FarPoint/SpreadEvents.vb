@@ -7,12 +7,6 @@ Namespace FarPoint.Win.Spread
         Friend Sub New(owner As FpSpread)
             Me.Owner = owner
         End Sub
-
-        Public ReadOnly Property Sheets As SheetViewCollection
-            Get
-                Return Owner.Sheets
-            End Get
-        End Property
     End Class
 
     Public Class CellClickEventArgs
