@@ -387,9 +387,9 @@ Partial Class FrmPsyEmerTreat
         '
         Me.lblTilde.Location = New System.Drawing.Point(154, 566)
         Me.lblTilde.Name = "lblTilde"
-        Me.lblTilde.Size = New System.Drawing.Size(120, 24)
+        Me.lblTilde.Size = New System.Drawing.Size(16, 24)
         Me.lblTilde.TabIndex = 26
-        Me.lblTilde.Text = "~         (HHMM)"
+        Me.lblTilde.Text = "~"
         '
         'txtETime
         '

@@ -43,14 +43,15 @@ Public Class GroupTests
         Run(f, "sprHis_CellDoubleClick", f.sprHis, New FarPoint.Win.Spread.CellClickEventArgs(f.sprHis.GetRootWorkbook, 0, 0, 0, 0, MouseButtons.Left, False, False))
     End Sub
 
-    ' Adds every listed patient, sets the session's time and doctor and saves it as kind ("0" save, "1" temp save).
-    Private Shared Function Save(f As frmGTheraphy, kind As String, s As String, e As String, Optional add As Boolean = True) As Boolean
+    ' Adds every listed patient, fills the session header and clicks 저장 (final) or 임시저장 (temp).
+    Private Shared Sub Save(f As frmGTheraphy, final As Boolean, s As String, e As String, Optional add As Boolean = True)
         If add Then Run(f, "전체추가_Click", f, EventArgs.Empty)
         f.dtpStime.Value = Date.ParseExact(D & s, "yyyyMMddHHmm", Nothing)
         f.dtpEtime.Value = Date.ParseExact(D & e, "yyyyMMddHHmm", Nothing)
-        Dim args As New frmGTheraphy.SaveArgs With {.Jinchal = "01", .Group = "전체", .Host = "박치료", .Theme = "대인관계", .Content = "참여함"}
-        Return Run(f, "psySave", kind, 0, args)
-    End Function
+        f.cmbJinchal.SelectedIndex = 0
+        f.txtHost.Text = "박치료" : f.txtTheme.Text = "대인관계" : f.txtContent.Text = "참여함"
+        Run(f, "btnSave_Click", If(final, f.btnSave, f.btnTempSave), EventArgs.Empty)
+    End Sub
 
     Private Shared Function Count(sql As String) As Integer
         Return CInt(TestDb.Scalar(sql))
@@ -86,7 +87,7 @@ Public Class GroupTests
     <Fact>
     Public Sub TempSave_ThenReopenAndSave_WritesTheOrders_DeleteCancelsThem()
         Dim f = Open()
-        Assert.True(Save(f, "1", "1000", "1100"))
+        Save(f, False, "1000", "1100")
         Assert.Equal("1", TestDb.Scalar("SELECT pg_etc1 FROM psygrouptherapy"))
         Assert.Equal(2, Count("SELECT COUNT(*) FROM psysingletherapy WHERE ps_stime = '1000' AND ps_jyauto = 0"))
         Assert.Equal(0, f.sprTarget.Sheets(0).RowCount)
@@ -94,7 +95,7 @@ Public Class GroupTests
         Reopen(f)
         Assert.Equal("박치료", f.txtHost.Text)
         Assert.Equal(2, f.sprTarget.Sheets(0).RowCount)
-        Assert.True(Save(f, "0", "1000", "1100", False))
+        Save(f, True, "1000", "1100", False)
         Assert.Equal("0", TestDb.Scalar("SELECT pg_etc1 FROM psygrouptherapy"))
         Assert.Equal(2, Count("SELECT COUNT(*) FROM psysingletherapy p JOIN jinryo01.jy202412 ON jy_auto = ps_jyauto WHERE jy_dc = '0'"))
 
@@ -108,7 +109,7 @@ Public Class GroupTests
     <Fact>
     Public Sub DeletingASavedPatient_CancelsTheRowAndItsOrderAtOnce()
         Dim f = Open()
-        Assert.True(Save(f, "0", "1000", "1100"))
+        Save(f, True, "1000", "1100")
         Reopen(f)
         f.sprTarget.Sheets(0).SetActiveCell(0, 1)
         Run(f, "TargetDelete", -1, True, False)
@@ -119,26 +120,26 @@ Public Class GroupTests
     <Fact>
     Public Sub SavingWithoutPatients_IsRefused()
         Dim f = Open()
-        Assert.False(Save(f, "0", "1000", "1100", False))
+        Save(f, True, "1000", "1100", False)
         Assert.Contains("대상환자를 추가하세요.!!", TestDb.Messages)
         Assert.Equal(0, Count("SELECT COUNT(*) FROM psygrouptherapy"))
     End Sub
 
     <Fact>
     Public Sub AnOverlappingSession_AsksAndStopsOnNo_AnAdjacentOneSaves()
-        Assert.True(Save(Open(), "0", "1000", "1100"))
+        Save(Open(), True, "1000", "1100")
         TestDb.Answer = DialogResult.No
-        Assert.False(Save(Open(), "0", "1030", "1130"))
+        Save(Open(), True, "1030", "1130")
         Assert.Contains(TestDb.Messages, Function(m) m.Contains("NN021-일반집단정신치료[10:00~11:00]"))
         TestDb.Messages.Clear()
-        Assert.True(Save(Open(), "0", "1100", "1200"))
+        Save(Open(), True, "1100", "1200")
         Assert.Empty(TestDb.Messages)
         Assert.Equal(2, Count("SELECT COUNT(*) FROM psygrouptherapy"))
     End Sub
 
     <Fact>
     Public Sub History_ShowsThePatientsRecordsOfAllKinds()
-        Save(Open(), "0", "1000", "1100")
+        Save(Open(), True, "1000", "1100")
         TestDb.Exec("INSERT INTO psysingletherapy (ps_gubun, ps_cancel, ps_saup, ps_weibgu, ps_chart, ps_ymd, ps_content) VALUES ('NN011', '0', '01', '1', '00000001', '20241203', '면담')")
         Using h As New frmSingleChart("", "")
             h.sChart = "00000001" : h.sSymd = "20241101" : h.sEymd = "20241231"
@@ -151,7 +152,7 @@ Public Class GroupTests
 
     <Fact>
     Public Sub JyDelWithPS_ListsOrdersOfUnlinkedRows_AndDiscontinuesTheTicked()
-        Save(Open(), "0", "1000", "1100")
+        Save(Open(), True, "1000", "1100")
         TestDb.Exec("UPDATE psysingletherapy SET ps_jyauto = 0 WHERE ps_chart = '00000002'")
         Using j As New frmJyDelWithPS With {.Saup = "01", .gUsrR = New userRecord With {.ID = "doc1"}}
             j.dti_Symd.Value = New Date(2024, 12, 1) : j.dti_Eymd.Value = New Date(2024, 12, 31)

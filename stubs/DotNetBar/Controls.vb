@@ -93,6 +93,14 @@ Namespace DevComponents.DotNetBar.Controls
         Inherits ComboBox
 
         Public Property Style As eDotNetBarStyle
+
+        ' An owner-drawn ComboBoxEx draws its own items.
+        Protected Overrides Sub OnDrawItem(e As DrawItemEventArgs)
+            e.DrawBackground()
+            If e.Index >= 0 Then TextRenderer.DrawText(e.Graphics, GetItemText(Items(e.Index)), e.Font, e.Bounds, e.ForeColor, TextFormatFlags.Left Or TextFormatFlags.VerticalCenter)
+            e.DrawFocusRectangle()
+            MyBase.OnDrawItem(e)
+        End Sub
     End Class
 
     Public Class RichTextBoxEx

@@ -110,6 +110,16 @@ Namespace DevComponents.Editors.DateTimeAdv
             End Set
         End Property
 
+        ' An empty or Nothing text empties the input, as setting Value to Nothing does.
+        Public Overrides Property Text As String
+            Get
+                Return If(empty, "", MyBase.Text)
+            End Get
+            Set(value As String)
+                If String.IsNullOrEmpty(value) Then Me.Value = Nothing Else MyBase.Text = value
+            End Set
+        End Property
+
         Public Shadows Property Format As eDateTimePickerFormat
             Get
                 Return fmt
