@@ -135,12 +135,12 @@ Module Program
         frm.Show()
     End Sub
 
-    ' Runs the message loop until the last open form has closed.
+    ' Runs the message loop until no form of the module is shown any more.
     Private Class LastFormContext
         Inherits ApplicationContext
         Private WithEvents tm As New Timer With {.Interval = 500, .Enabled = True}
         Private Sub tm_Tick(sender As Object, e As EventArgs) Handles tm.Tick
-            If Application.OpenForms.Count = 0 Then ExitThread()
+            If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Visible) Then ExitThread()
         End Sub
     End Class
 End Module

@@ -65,7 +65,7 @@ Public Class frmJyDelWithPS
                 CellX(shtS, cRow, "차트번호").Value = jY.Chart
                 CellX(shtS, cRow, "유형").Value = jY.Yuhyung
                 CellX(shtS, cRow, "병실").Value = pS.Bscode
-                CellX(shtS, cRow, "입원일자").Value = Format$(pS.Ibymd, "0000-00-00")
+                CellX(shtS, cRow, "입원일자").Value = Format$(Val(pS.Ibymd), "0000-00-00")
                 CellX(shtS, cRow, "사업").Value = jY.Saup
                 CellX(shtS, cRow, "진찰실").Value = jY.Jinchal
                 CellX(shtS, cRow, "약수가코드").Value = jY.Yscode

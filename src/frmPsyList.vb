@@ -44,7 +44,7 @@ Public Class frmPsyList
             Dim d = CType(rows(i), IDictionary(Of String, Object))
             CellX(sv, i, "구분").Value = If(d("kind") & "" = "1", "개인", "집단")
             CellX(sv, i, "일자").Value = Format(Val(d("ymd") & ""), "0000-00-00")
-            CellX(sv, i, "시간").Value = Get_TimeString(d("stime") & "") & "~" & Get_TimeString(d("etime") & "")
+            CellX(sv, i, "시간").Value = If(d("stime") & "" = "", "", Get_TimeString(d("stime") & "") & "~" & Get_TimeString(d("etime") & ""))
             CellX(sv, i, "치료명").Value = Get_psyName(d("gubun") & "")
             CellX(sv, i, "차트번호").Value = d("chart") & ""
             CellX(sv, i, "수진자").Value = d("suname") & ""

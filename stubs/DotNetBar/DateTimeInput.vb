@@ -163,6 +163,17 @@ Namespace DevComponents.Editors.DateTimeAdv
             MyBase.OnValueChanged(e)
         End Sub
 
+        ' Typing a digit, an arrow or a click into an empty input fills it with now, to be edited.
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            If empty AndAlso ((e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) OrElse e.KeyCode = Keys.Up OrElse e.KeyCode = Keys.Down) Then Me.Value = Date.Now
+            MyBase.OnKeyDown(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            If empty Then Me.Value = Date.Now
+            MyBase.OnMouseDown(e)
+        End Sub
+
         Protected Overrides Sub OnCloseUp(e As EventArgs)
             MyBase.OnCloseUp(e)
             If empty Then OnValueChanged(EventArgs.Empty)
