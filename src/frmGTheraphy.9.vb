@@ -1,5 +1,4 @@
 Imports cspModCommon
-Imports cspModCommon.modCommon
 Imports cspVarSetup.clsVarSetup
 Imports FarPoint.Win.Spread
 

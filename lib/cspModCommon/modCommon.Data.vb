@@ -260,12 +260,12 @@ Namespace cspModCommon
             Return s.Substring(0, 4) & "-" & s.Substring(4, 2) & "-" & s.Substring(6, 2)
         End Function
 
-        ''' <summary>Room of a bscode (3 ward + 4 room + 2 bed): kind 0 room-bed, 1 room only.</summary>
+        ''' <summary>Room of a bscode (3 ward + 4 room + 2 bed): kind 0 room/bed, 1 room only.</summary>
         Public Function Bstrim(bsCode As String, Optional kind As Integer = 0) As String
             Dim s = Trim(bsCode & "")
             If s.Length < 7 Then Return s
             If kind = 1 OrElse s.Length < 9 Then Return s.Substring(3, 4)
-            Return s.Substring(3, 4) & "-" & s.Substring(7, 2)
+            Return s.Substring(3, 4) & "/" & s.Substring(7, 2)
         End Function
 
         ''' <summary>Age on ymd of someone born on birthday: the first three characters are the years.</summary>
