@@ -57,7 +57,9 @@ Module Program
                 Dim p = Patient(a(2))
                 psy.ShowPsyEmerTreat(user, a(2), If(a(3) = "", today, a(3)), p("yuhyung"), p("jinchal"))
             Case "batchsign"
-                psy.ShowPsyBatchSign(user, "")
+                Dim signNo = "", result = ""
+                clsSign.Request(user, today, "정신과 일괄 서명", result, signNo, "", "")
+                psy.ShowPsyBatchSign(user, signNo)
             Case "stats"
                 psy.PsyTongGye(user)
             Case "restraintprint"

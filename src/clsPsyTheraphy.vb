@@ -449,7 +449,7 @@ Public Class HotkeyManager
         If newText <> "" Then
             _rText.SelectedText = newText
         Else
-            _rText.SelectionStart = _selStart
+            _rText.Select(_selStart, 0)
         End If
 
     End Sub
@@ -483,8 +483,9 @@ Public Class PsyEmerTreatController
     End Property
 
     Friend Sub LoadDataByAuto(Auto As Double)
-        _view.SetChartInfo(_info)
         Dim formModel = SsPetRepository.GetModelByAuto(Auto)
+        If formModel IsNot Nothing AndAlso formModel.Ymd <> _info.Ymd Then _info.SetYmd(formModel.Ymd)
+        _view.SetChartInfo(_info)
         If formModel Is Nothing Then
             _view.Clear(_mUsrR.ID)
         Else

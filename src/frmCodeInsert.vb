@@ -22,10 +22,8 @@ Public Class frmCodeInsert
         ' One handler serves three buttons, dispatched by upper-cased control name.
         Select Case CType(sender, ButtonX).Name.ToUpper
             Case "btnSave".ToUpper
-                Call Savego()
+                If Not Savego() Then Exit Sub
 
-                ' This also runs when Savego returned early on a failed check, so the fields are
-                ' cleared either way.
                 txtCode.Text = ""
                 txtJo.Text = ""
 
@@ -98,7 +96,7 @@ Public Class frmCodeInsert
     ''' <summary>
     ''' 저장
     ''' </summary>
-    Private Sub Savego()
+    Private Function Savego() As Boolean
         Dim mySql As String
 
         Dim mygbn As String = Strings.Left(cmbGubun.Text, 2)
@@ -109,17 +107,17 @@ Public Class frmCodeInsert
 
         If mygbn = "" Then
             Call Msg("구분을 선택하시고 저장하여 주십시요.", MessageBoxButtons.OK, 1, "")
-            Exit Sub
+            Return False
         End If
 
         If mycode = "" Then
             Call Msg("코드를 입력하고 저장하여 주십시요.", MessageBoxButtons.OK, 1, "")
-            Exit Sub
+            Return False
         End If
 
         If MyMyung = "" Then
             Call Msg("내용을 입력하시고 저장하여 주십시요.", MessageBoxButtons.OK, 1, "")
-            Exit Sub
+            Return False
         End If
 
         ' This runs after the template text was captured above, so its changes to txtJo are not
@@ -149,8 +147,8 @@ Public Class frmCodeInsert
                         & " '" & SqlStr(mygbn, 0) & "', '" & SqlStr(gumyung, 0) & "', '" & SqlStr(mycode, 0) & "', '" & MyMyung & "' , '" & SqlStr(CodeUsrR.ID, 0) & "', '', '', '', '', '')"
 
         Call My_EXECUTE(myCon, mySql, "")
-
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>
     ''' 삭제

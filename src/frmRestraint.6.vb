@@ -213,7 +213,7 @@ Partial Public Class frmRestraint
 
             ' The cases are numbers, so the stored text is compared as a number. Values 1 to 5 map
             ' to options A to E.
-            Select Case Val(RR.RRfield4)
+            Select Case RR.RRfield4
                 Case 1
                     chk_kind02_01_A.Checked = True
                 Case 2

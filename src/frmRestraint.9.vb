@@ -235,12 +235,13 @@ Partial Public Class frmRestraint
             Msg("환자를 선택해 주세요!!", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
-        Dim f As New frmRestraintSbHistory
-        f.Chart = txtChart.Text
-        f.ShowDialog()
-        If Trim(f.Myung) <> "" Then
-            txtDiagnosis.Text = If(Trim(txtDiagnosis.Text) = "", f.Myung, txtDiagnosis.Text & vbCrLf & f.Myung)
-        End If
+        Using f As New frmRestraintSbHistory
+            f.Chart = txtChart.Text
+            f.ShowDialog()
+            If Trim(f.Myung) <> "" Then
+                txtDiagnosis.Text = If(Trim(txtDiagnosis.Text) = "", f.Myung, txtDiagnosis.Text & vbCrLf & f.Myung)
+            End If
+        End Using
     End Sub
 
     Private Sub cmbListSearch_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbListSearch.SelectedIndexChanged

@@ -87,12 +87,12 @@ Public Class frmRestraintList
             Exit Sub
         End If
 
-        Dim f As New frmRestRaintASRelease
-        f.ShowDialog()
-        If f.RYmd = "" Then Exit Sub
-
-        DpExecute(myCon, " UPDATE restraint SET rr_releaseymd = @RYmd, rr_releasetime = @RTime WHERE rr_auto IN @autos AND rr_releaseymd = '' AND rr_dc <> '1' ",
-                  New With {f.RYmd, f.RTime, autos}, WSREC.DBDir)
+        Using f As New frmRestRaintASRelease
+            f.ShowDialog()
+            If f.RYmd = "" Then Exit Sub
+            DpExecute(myCon, " UPDATE restraint SET rr_releaseymd = @RYmd, rr_releasetime = @RTime WHERE rr_auto IN @autos AND rr_releaseymd = '' AND rr_dc <> '1' ",
+                      New With {f.RYmd, f.RTime, autos}, WSREC.DBDir)
+        End Using
         Call ListLoad()
     End Sub
 

@@ -416,7 +416,7 @@ Partial Public Class frmSTheraphy
         If UCase(WSREC.Setup240) = "Y" Then
             Select Case EMRSign
                 Case 1
-                    If Not EMRSignRequest(CurrentUser, SelectedPsy.Name, myYmd, PJinchal, EMRSignAuto, EMRDocSignAuto, "") Then
+                    If Not EMRSignRequest(CurrentUser, "", SelectedPsy.Name, myYmd, PJinchal, EMRSignAuto, EMRDocSignAuto) Then
                         Msg("사인을 하셔야 삭제 할 수 있습니다.!!", MessageBoxButtons.OK, 1, "")
                         Return False
                     End If

@@ -158,7 +158,7 @@ Partial Public Class frmSTheraphy
         If UCase(WSREC.Setup240) = "Y" Then
             Select Case EMRSign
                 Case 1
-                    If EMRSignRequest(CurrentUser, SelectedPsy.Name, ymd, PJinchal, EMRSignAuto, EMRDocSignAuto, "") = False Then
+                    If EMRSignRequest(CurrentUser, "", SelectedPsy.Name, ymd, PJinchal, EMRSignAuto, EMRDocSignAuto) = False Then
                         Msg("사인을 하셔야 저장 할 수 있습니다.!!", MessageBoxButtons.OK, 1, "")
                         Return False
                     End If

@@ -55,16 +55,17 @@ Public Class EmergencyTests
     End Sub
 
     <Fact>
-    Public Sub History_LoadsARecordByItsRow_AndDeleteRemovesIt()
-        TestDb.Exec("INSERT INTO sspet (pet_auto, pet_ymd, pet_chart, pet_yuhyung, pet_suname, pet_check, pet_jindan) VALUES (5, '20261202', 'E0000001', '1', '홍길동', '1', '어제 기록')")
+    Public Sub History_LoadsARecordByItsRow_WithThatDaysAdmission_AndDeleteRemovesIt()
+        TestDb.Exec("INSERT INTO sspet (pet_auto, pet_ymd, pet_chart, pet_yuhyung, pet_suname, pet_check, pet_jindan) VALUES (5, '20250105', 'E0000001', '1', '홍길동', '1', '지난 입원 기록')")
         Dim f = Open()
         Assert.Equal("", f.txtJindan.Text)
-        Assert.Equal("2026-12-02", f.sprHistory.Sheets(0).Cells(0, 0).Value)
+        Assert.Equal("2025-01-05", f.sprHistory.Sheets(0).Cells(0, 0).Value)
         Run(f, "sprHistory_CellDoubleClick", f.sprHistory, New FarPoint.Win.Spread.CellClickEventArgs(f.sprHistory.GetRootWorkbook, 0, 0, 0, 0, MouseButtons.Left, False, False))
-        Assert.Equal("어제 기록", f.txtJindan.Text)
+        Assert.Equal("지난 입원 기록", f.txtJindan.Text)
+        Assert.Contains("입원일 2025-01-01", f.lblPatient.Text)
 
         Click(f, "btnDelete")
-        Assert.Contains("홍길동님의 2026-12-02의 auto : 5 자료를 삭제하시겠습니까?", TestDb.Messages)
+        Assert.Contains("홍길동님의 2025-01-05의 auto : 5 자료를 삭제하시겠습니까?", TestDb.Messages)
         Assert.Equal(0L, TestDb.Scalar("SELECT COUNT(*) FROM sspet"))
         Assert.Equal(0, f.sprHistory.Sheets(0).RowCount)
         Click(f, "btnDelete")
@@ -103,7 +104,10 @@ Public Class EmergencyTests
     Public Sub APhraseSavedFromTheForm_IsFoundAgain_BySearchAndByF9()
         Dim ins As New frmCodeInsert With {.CodeUsrR = User}
         ins.cmbGubun.Text = "A2 현증상조회"
-        ins.txtCode.Text = "12" : ins.txtJo.Text = "환청 호소"
+        ins.txtJo.Text = "환청 호소"
+        Run(ins, "btnSave_Click", ins.btnSave, EventArgs.Empty)
+        Assert.Equal(("코드를 입력하고 저장하여 주십시요.", "환청 호소"), (TestDb.Messages.Single, ins.txtJo.Text))
+        ins.txtCode.Text = "12"
         Run(ins, "btnSave_Click", ins.btnSave, EventArgs.Empty)
         Assert.Equal("A2|00000012|환청 호소|n1", TestDb.Scalar("SELECT CONCAT_WS('|', ss_gubun, ss_code, ss_myung, ss_username) FROM ss"))
 
@@ -116,9 +120,9 @@ Public Class EmergencyTests
         f.txtJungsang.SelectionStart = 6
         Run(f, "txtCode_KeyDown", f.txtJungsang, New KeyEventArgs(Keys.F9))
         Assert.Equal("불안 환청 호소", f.txtJungsang.Text)
-        f.txtJungsang.Text = "불안 99"
-        f.txtJungsang.SelectionStart = 6
+        f.txtJungsang.Text = "99 불안"
+        f.txtJungsang.SelectionStart = 2
         Run(f, "txtCode_KeyDown", f.txtJungsang, New KeyEventArgs(Keys.F9))
-        Assert.Equal("불안 99", f.txtJungsang.Text)
+        Assert.Equal(("99 불안", 2, 0), (f.txtJungsang.Text, f.txtJungsang.SelectionStart, f.txtJungsang.SelectionLength))
     End Sub
 End Class

@@ -21,6 +21,8 @@ Public Class RestraintTests
             TestDb.Exec("INSERT INTO it (it_auto, it_chart, it_suname, it_ibymd, it_saup, it_birthday, it_sex, it_gubun, it_jinchal) VALUES (@p0, @p1, @p2, '20261201', '01', '19800101', @p3, '1', '01')", p(0), p(1), p(2), p(3))
             TestDb.Exec("INSERT INTO ich (ch_itauto, ch_chart, ch_ibymd, ch_startymd, ch_endymd, ch_jabo, ch_kwamok, ch_yuhyung, ch_saup) VALUES (@p0, @p1, '20261201', '20261201', '', '0', '03', '01', '01')", p(0), p(1))
             TestDb.Exec("INSERT INTO bsh (bsh_itauto, bsh_chart, bsh_ibymd, bsh_ymd, bsh_bscode, bsh_jinchal) VALUES (@p0, @p1, '20261201', '20261201', @p2, '01')", p(0), p(1), p(4))
+            TestDb.Exec("INSERT INTO wj (wj_chart, wj_suname, wj_birthday, wj_sex) VALUES (@p0, @p1, '19800101', @p2)", p(1), p(2), p(3))
+            TestDb.Exec("INSERT INTO bh (bh_chart, bh_yuhyung, bh_chymd) VALUES (@p0, '01', '20200101')", p(1))
         Next
     End Sub
 
@@ -157,10 +159,13 @@ Public Class RestraintTests
     End Sub
 
     <Fact>
-    Public Sub Delete_FlagsRecordAndRows_AndCancelsNN100Order()
+    Public Sub SaveWithFee_OrdersNN100_AndDelete_FlagsRecordAndCancelsIt()
         Dim f = Open()
+        f.chkSugaBool.Checked = True
         Dim auto = SaveNew(f)
-        TestDb.Exec("INSERT INTO psysingletherapy (ps_gubun, ps_cancel, ps_chart, ps_ymd, ps_etc2, ps_jyauto) VALUES ('NN100', '0', '00000101', @p0, @p1, 0)", Format(Date.Now, "yyyyMMdd"), CStr(auto))
+        f.chkSugaBool.Checked = False
+        Dim jyAuto = TestDb.Scalar("SELECT ps_jyauto FROM psysingletherapy WHERE ps_gubun = 'NN100' AND ps_saup = '01' AND ps_etc2 = @p0", CStr(auto))
+        Assert.True(CLng(jyAuto) > 0)
         OpenHistory(f, 0)
         Run(f, "btnDelete_Click", f, EventArgs.Empty)
         Assert.Equal("1", TestDb.Scalar("SELECT rr_dc FROM restraint WHERE rr_auto = @p0", auto))
@@ -225,7 +230,7 @@ Public Class RestraintTests
     End Class
 
     <Fact>
-    Public Sub RecordList_ListsPeriod_HandsPickOn_AndReleasesChecked()
+    Public Sub RecordList_ListsPeriod_AndHandsPickOn()
         TestDb.Exec("INSERT INTO restraint (rr_chart, rr_suname, rr_jinchal, rr_ibymd, rr_ymd, rr_time, rr_dc) VALUES ('00000101', '홍길동', '01', '20261201', '20261214', '0900', '0'), ('00000102', '김영희', '01', '20261201', '20261001', '0900', '0')")
         Dim l As New Listener
         Dim f As New frmRestraintList With {.gubun = 1, .MainFormRef = l, .mUsrR = Nurse}
@@ -251,6 +256,7 @@ Public Class RestraintTests
     Public Sub StoredRecord_ReadsAge_AndPrintFindsMonitoringSignature()
         Dim f = Open()
         f.EMRSignImage = New Bitmap(4, 4)
+        TestDb.Exec("INSERT INTO restraintmonitoring (rrm_rrauto, rrm_writersign, rrm_dc) VALUES (9, '', '0')")
         Dim auto = SaveNew(f)
         Dim dt = My_SELECT(myCon, "SELECT * FROM restraint", WSREC.DBDir)
         Assert.Equal("46", CStr(New clsPsyTheraphy().psyRDataReadFromDR(dt.Rows(0)).Age))
