@@ -122,10 +122,15 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ' Between BeginInit and EndInit the editor raises no CheckedChanged.
+        Friend Initializing As Boolean
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            Initializing = True
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            Initializing = False
         End Sub
     End Class
 
@@ -165,7 +170,7 @@ Namespace DevExpress.XtraEditors
                     If c IsNot Me AndAlso c.Properties.RadioGroupIndex = Properties.RadioGroupIndex Then c.Checked = False
                 Next
             End If
-            MyBase.OnCheckedChanged(e)
+            If Not Properties.Initializing Then MyBase.OnCheckedChanged(e)
         End Sub
     End Class
 
