@@ -780,7 +780,13 @@ Namespace FarPoint.Win.Spread
             End Select
             If hPos = HorizontalPosition.Left OrElse c < left Then left = c
             If c > left AndAlso ColumnX(sv, c) + sv.Columns.SizeOf(Math.Max(c, 0)) > CellArea().Right Then left = c
-            SetTop(top, left)
+            ' The view scrolls no further than its last row needs: rows that all fit stay at the top.
+            Dim room = CellArea().Height - HeaderHeight(sv), h As Single = 0, maxTop = 0
+            For k = sv.RowCount - 1 To 0 Step -1
+                If sv.Rows.List(k).Visible Then h += sv.Rows.SizeOf(k)
+                If h > room Then maxTop = k + 1 : Exit For
+            Next
+            SetTop(Math.Min(top, maxTop), left)
         End Sub
 #End Region
     End Class
