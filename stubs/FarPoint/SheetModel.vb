@@ -239,39 +239,30 @@ Namespace FarPoint.Win.Spread
         End Property
     End Class
 
-    ''' <summary>A row or a block of rows (or header rows).</summary>
-    Public Class Row
+    ''' <summary>A row or column, or a block of them: what rows and columns hold alike.</summary>
+    Public MustInherit Class LineItem
         Friend ReadOnly Sheet As SheetView
-        Friend ReadOnly Owner As Rows
+        Friend ReadOnly Owner As Lines
         Public ReadOnly Property Index As Integer
-        Private ReadOnly _last As Integer
+        Protected ReadOnly _last As Integer
 
-        Friend Sub New(owner As Rows, index As Integer, last As Integer)
+        Friend Sub New(owner As Lines, index As Integer, last As Integer)
             Me.Owner = owner
             Sheet = owner.Sheet
             Me.Index = index
             _last = last
         End Sub
 
-        Private Function Info() As LineInfo
+        Private Protected Function Info() As LineInfo
             Return Owner.Info(Index)
         End Function
 
-        Private Sub Apply(action As Action(Of LineInfo))
+        Private Protected Sub Apply(action As Action(Of LineInfo))
             For i = Index To _last
                 action(Owner.Info(i))
             Next
             Sheet.Changed()
         End Sub
-
-        Public Property Height As Single
-            Get
-                Return Owner.SizeOf(Index)
-            End Get
-            Set(v As Single)
-                Apply(Sub(l) l.Size = v)
-            End Set
-        End Property
 
         Public Property Visible As Boolean
             Get
@@ -364,35 +355,37 @@ Namespace FarPoint.Win.Spread
         End Property
 
         Public Property VisualStyles As FarPoint.Win.VisualStyles
+    End Class
+
+    ''' <summary>A row or a block of rows (or header rows).</summary>
+    Public Class Row
+        Inherits LineItem
+
+        Friend Sub New(owner As Rows, index As Integer, last As Integer)
+            MyBase.New(owner, index, last)
+        End Sub
+
+        Public Property Height As Single
+            Get
+                Return Owner.SizeOf(Index)
+            End Get
+            Set(v As Single)
+                Apply(Sub(l) l.Size = v)
+            End Set
+        End Property
+
 
         Public Sub Remove()
-            Owner.Remove(Index, _last - Index + 1)
+            CType(Owner, Rows).Remove(Index, _last - Index + 1)
         End Sub
     End Class
 
     ''' <summary>A column or a block of columns (or row-header columns).</summary>
     Public Class Column
-        Friend ReadOnly Sheet As SheetView
-        Friend ReadOnly Owner As Columns
-        Public ReadOnly Property Index As Integer
-        Private ReadOnly _last As Integer
+        Inherits LineItem
 
         Friend Sub New(owner As Columns, index As Integer, last As Integer)
-            Me.Owner = owner
-            Sheet = owner.Sheet
-            Me.Index = index
-            _last = last
-        End Sub
-
-        Private Function Info() As LineInfo
-            Return Owner.Info(Index)
-        End Function
-
-        Private Sub Apply(action As Action(Of LineInfo))
-            For i = Index To _last
-                action(Owner.Info(i))
-            Next
-            Sheet.Changed()
+            MyBase.New(owner, index, last)
         End Sub
 
         Public Property Label As String
@@ -413,96 +406,6 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        Public Property Visible As Boolean
-            Get
-                Return Info().Visible
-            End Get
-            Set(v As Boolean)
-                Apply(Sub(l) l.Visible = v)
-            End Set
-        End Property
-
-        Public Property Locked As Boolean
-            Get
-                Return Info().Locked.GetValueOrDefault()
-            End Get
-            Set(v As Boolean)
-                Apply(Sub(l) l.Locked = v)
-            End Set
-        End Property
-
-        Public Property BackColor As Color
-            Get
-                Return Info().BackColor
-            End Get
-            Set(v As Color)
-                Apply(Sub(l) l.BackColor = v)
-            End Set
-        End Property
-
-        Public Property ForeColor As Color
-            Get
-                Return Info().ForeColor
-            End Get
-            Set(v As Color)
-                Apply(Sub(l) l.ForeColor = v)
-            End Set
-        End Property
-
-        Public Property Font As Font
-            Get
-                Return Info().Font
-            End Get
-            Set(v As Font)
-                Apply(Sub(l) l.Font = v)
-            End Set
-        End Property
-
-        Public Property HorizontalAlignment As CellHorizontalAlignment
-            Get
-                Return Info().HAlign
-            End Get
-            Set(v As CellHorizontalAlignment)
-                Apply(Sub(l) l.HAlign = v)
-            End Set
-        End Property
-
-        Public Property VerticalAlignment As CellVerticalAlignment
-            Get
-                Return Info().VAlign
-            End Get
-            Set(v As CellVerticalAlignment)
-                Apply(Sub(l) l.VAlign = v)
-            End Set
-        End Property
-
-        Public Property CellType As BaseCellType
-            Get
-                Return Info().CellType
-            End Get
-            Set(v As BaseCellType)
-                Apply(Sub(l) l.CellType = v)
-            End Set
-        End Property
-
-        Public Property Tag As Object
-            Get
-                Return Info().Tag
-            End Get
-            Set(v As Object)
-                Apply(Sub(l) l.Tag = v)
-            End Set
-        End Property
-
-        Public Property Resizable As Boolean
-            Get
-                Return Info().Resizable
-            End Get
-            Set(v As Boolean)
-                Apply(Sub(l) l.Resizable = v)
-            End Set
-        End Property
-
         Public Property ImeMode As ImeMode
             Get
                 Return Info().ImeMode
@@ -512,19 +415,17 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        Public Property VisualStyles As FarPoint.Win.VisualStyles
     End Class
 
-    ''' <summary>The rows of a sheet or of a header; index -1 stands for the defaults new rows take.</summary>
-    Public Class Rows
+    ''' <summary>The rows or columns of a sheet or of a header; index -1 stands for the defaults new ones take.</summary>
+    Public MustInherit Class Lines
         Friend ReadOnly Sheet As SheetView
         Friend ReadOnly List As New List(Of LineInfo)
-        Friend ReadOnly Def As New LineInfo With {.Size = 20}
-        Private ReadOnly _isData As Boolean
+        Friend ReadOnly Def As New LineInfo
 
-        Friend Sub New(sheet As SheetView, isData As Boolean)
+        Friend Sub New(sheet As SheetView, defaultSize As Single)
             Me.Sheet = sheet
-            _isData = isData
+            Def.Size = defaultSize
         End Sub
 
         Friend Function Info(i As Integer) As LineInfo
@@ -549,6 +450,17 @@ Namespace FarPoint.Win.Spread
                 Return List.Count
             End Get
         End Property
+
+    End Class
+
+    Public Class Rows
+        Inherits Lines
+        Private ReadOnly _isData As Boolean
+
+        Friend Sub New(sheet As SheetView, isData As Boolean)
+            MyBase.New(sheet, 20)
+            _isData = isData
+        End Sub
 
         Public ReadOnly Property [Default] As Row
             Get
@@ -588,37 +500,11 @@ Namespace FarPoint.Win.Spread
     End Class
 
     Public Class Columns
-        Friend ReadOnly Sheet As SheetView
-        Friend ReadOnly List As New List(Of LineInfo)
-        Friend ReadOnly Def As New LineInfo With {.Size = 60}
+        Inherits Lines
 
         Friend Sub New(sheet As SheetView, defaultWidth As Single)
-            Me.Sheet = sheet
-            Def.Size = defaultWidth
+            MyBase.New(sheet, defaultWidth)
         End Sub
-
-        Friend Function Info(i As Integer) As LineInfo
-            Return If(i = -1, Def, List(i))
-        End Function
-
-        Friend Function SizeOf(i As Integer) As Single
-            Dim l = Info(i)
-            Return If(l.Size < 0, Def.Size, l.Size)
-        End Function
-
-        Friend Sub SetCount(n As Integer)
-            While List.Count < n
-                List.Add(Def.CopyDefault())
-            End While
-            If List.Count > n Then List.RemoveRange(n, List.Count - n)
-            Sheet.Changed()
-        End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
 
         Public ReadOnly Property [Default] As Column
             Get
