@@ -107,7 +107,7 @@ Module Program
                     p("sex") = rd("it_sex").ToString : p("bscode") = rd("it_bscode").ToString
                     p("jinchal") = rd("it_jinchal").ToString : p("saup") = rd("ch_saup").ToString
                     p("yuhyung") = rd("ch_yuhyung").ToString
-                    If IsDate(Format(Val(rd("it_birthday").ToString), "0000-00-00")) Then p("age") = CStr(DateDiff(DateInterval.Year, CDate(Format(Val(rd("it_birthday").ToString), "0000-00-00")), Date.Now))
+                    If rd("it_birthday").ToString <> "" Then p("age") = CStr(Val(Strings.Left(AgeCalculate(Format(Date.Now, "yyyyMMdd"), rd("it_birthday").ToString), 3)))
                 End If
             End Using
         End Using
