@@ -24,8 +24,7 @@ Namespace cspModCommon
 
         ''' <summary>The department (kwamok) of a doctor code as of a date.</summary>
         Public Function doctorKwamokSeek(Jinchal As String, Ymd As String) As String
-            Dim sql = " SELECT doctor_kwamok FROM doctor WHERE doctor_code = @Jinchal AND doctor_ymd <= @Ymd ORDER BY doctor_ymd DESC LIMIT 1 "
-            Return Nz(DpQuery(Of String)(myCon, sql, New With {Jinchal, Ymd}, WSREC.DBDir).FirstOrDefault())
+            Return DoctorField("doctor_kwamok", Jinchal, Ymd)
         End Function
 
         ''' <summary>The admission's room/bed code (bsh) as of a date, for one doctor when Jinchal is given.</summary>

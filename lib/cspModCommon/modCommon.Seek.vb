@@ -5,9 +5,9 @@ Namespace cspModCommon
     ' Look-ups of names and codes in the main database (doctor, bsbase, bsh, ys, codebase).
     Partial Public Module modCommon
 
-        Private Function DoctorField(field As String, jinchal As String, ymd As String) As String
+        Private Function DoctorField(field As String, jinchal As String, ymd As String, Optional con As MySql.Data.MySqlClient.MySqlConnection = Nothing) As String
             Dim sql = $" SELECT {field} FROM doctor WHERE doctor_code = @jinchal AND doctor_ymd <= @ymd ORDER BY doctor_ymd DESC LIMIT 1 "
-            Return DpQueryFirst(Of String)(myCon, sql, New With {jinchal, ymd}, WSREC.DBDir) & ""
+            Return DpQueryFirst(Of String)(If(con, myCon), sql, New With {jinchal, ymd}, WSREC.DBDir) & ""
         End Function
 
         Public Function doctorNameSeek(jinchal As String, ymd As String) As String
@@ -22,8 +22,7 @@ Namespace cspModCommon
         End Function
 
         Public Function KwamokSeek(con As MySql.Data.MySqlClient.MySqlConnection, jinchal As String, ymd As String) As String
-            Dim sql = " SELECT doctor_kwamok FROM doctor WHERE doctor_code = @jinchal AND doctor_ymd <= @ymd ORDER BY doctor_ymd DESC LIMIT 1 "
-            Return DpQueryFirst(Of String)(con, sql, New With {jinchal, ymd}, WSREC.DBDir) & ""
+            Return DoctorField("doctor_kwamok", jinchal, ymd, con)
         End Function
 
         ''' <summary>Business unit of a doctor: departments below 80 belong to saup 01, the others to 02.</summary>
