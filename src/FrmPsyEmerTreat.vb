@@ -56,8 +56,9 @@ Public Class FrmPsyEmerTreat
     End Sub
 
     Private Function GetModel() As SsPetModel
+        Dim ymd = Format(dtiYmd.Value, "yyyyMMdd")
         Return New SsPetModel With {
-            .Auto = _auto, .Itauto = _info.Itauto, .Ymd = Format(dtiYmd.Value, "yyyyMMdd"), .Chart = _info.Wj.Chart,
+            .Auto = If(_auto > 0, _auto, SsPetRepository.GetAuto(_info.Wj.Chart, ymd, _info.Yuhyung)), .Itauto = _info.Itauto, .Ymd = ymd, .Chart = _info.Wj.Chart,
             .Yuhyung = _info.Yuhyung, .Suname = _info.Wj.Suname, .Check = "1", .Nai = _info.Nai, .Sex = _info.Wj.Sex,
             .Jumin = _info.Wj.Jumin, .Jinchal = _info.Jinchal, .Tel = _info.Wj.Tel, .Bs = _info.Bs, .Juso = _info.Wj.Juso,
             .Ibymd = _info.Ibymd, .Jindan = Trim(txtJindan.Text), .Jungsang = Trim(txtJungsang.Text), .Sayu = Trim(txtSayu.Text),

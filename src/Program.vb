@@ -47,9 +47,9 @@ Module Program
             Case "single"
                 psy.SingleTheraphyLoad(user, "", UCase(a(2)), user.Jinchal, If(a(3) = "", today, a(3)), If(a(4) = "", "1", a(4)), a(5))
             Case "group"
-                psy.EMRSocialWorkLoad(UCase(a(2)), user)
+                psy.EMRSocialWorkLoad(UCase(a(2)), user, tPJinchal:=user.Jinchal)
             Case "list"
-                psy.EMRSocialWorkLoad("NN000", user)
+                psy.EMRSocialWorkLoad("NN000", user, tPJinchal:=user.Jinchal)
             Case "history"
                 Dim p = Patient(a(2))
                 psy.PsyTheraphyHistory(p("saup"), a(2), p("suname"), p("sex"), p("age"), "1", p("ibymd"), p("bscode"), user)
@@ -58,7 +58,10 @@ Module Program
                 psy.ShowPsyEmerTreat(user, a(2), If(a(3) = "", today, a(3)), p("yuhyung"), p("jinchal"))
             Case "batchsign"
                 Dim signNo = "", result = ""
-                clsSign.Request(user, today, "정신과 일괄 서명", result, signNo, "", "")
+                If Not clsSign.Request(user, today, "정신과 일괄 서명", result, signNo, "", "") Then
+                    MessageBox.Show(result)
+                    Exit Sub
+                End If
                 psy.ShowPsyBatchSign(user, signNo)
             Case "stats"
                 psy.PsyTongGye(user)

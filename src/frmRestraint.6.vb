@@ -169,10 +169,10 @@ Partial Public Class frmRestraint
             End If
 
             ' Changing Checked can fire chkExtension_CheckedChanged, which may change btnSave and
-            ' dtpWrTime. Disabling btnSave after it keeps an extended record unsaveable.
+            ' dtpWrTime. Disabling btnSave after it keeps an extended record unsaveable; a repeat keeps it.
             If RR.Extension = "1" Then
                 chkExtension.Checked = True
-                btnSave.Enabled = False
+                If Not BanBok Then btnSave.Enabled = False
             Else
                 chkExtension.Checked = False
             End If

@@ -20,8 +20,10 @@ Partial Public Class frmRestraint
     ''' </summary>
     Private Sub Clear()
         lblAuto.Text = ""
-        ' Unchecking first lets its handler run before the write date and time are reset.
+        ' Unchecking first lets its handler run before the write date and time are reset; Save is left as it was.
+        Dim saveOn = btnSave.Enabled
         chkExtension.Checked = False
+        btnSave.Enabled = saveOn
         chkExtension.Enabled = False
         dtpWrYmd.Value = Date.Now
         dtpWrTime.Value = Date.Now

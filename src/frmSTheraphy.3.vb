@@ -533,8 +533,10 @@ Partial Public Class frmSTheraphy
         ' Changes raised while the form is loading are ignored.
         If Me.FormLoadChk = False Then Exit Sub
 
-        ' NewYmd is cleared so the history reloads from scratch.
+        ' The history sheet and its paging state are cleared so the history reloads from scratch.
         Me.NewYmd = ""
+        keyWordSBool = False
+        sprHistory.Sheets(0).RowCount = 0
         Me.HistoryLoad(Nothing)
     End Sub
 #End Region

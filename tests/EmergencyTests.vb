@@ -44,6 +44,7 @@ Public Class EmergencyTests
         Assert.Equal("7|44|003120105|20261201|조현병|09301045|n1|1", TestDb.Scalar("SELECT CONCAT_WS('|', pet_itauto, pet_nai, pet_bs, pet_ibymd, pet_jindan, pet_ctime, pet_username, pet_check) FROM sspet"))
         Assert.Empty(TestDb.Messages)
 
+        Click(f, "btnNew")
         f.txtJindan.Text = "양극성 장애"
         TestDb.Answer = DialogResult.No
         Click(f, "btnSave")

@@ -151,7 +151,8 @@ Public Class RestraintTests
         Run(f, "btnSave_Click_1", f, EventArgs.Empty)
         Assert.Equal("1", TestDb.Scalar("SELECT rr_extension FROM restraint WHERE rr_auto > @p0", auto))
 
-        f.lblAuto.Text = CStr(auto)
+        OpenHistory(f, 0)
+        Assert.True(f.chkExtension.Checked)
         Run(f, "기록지반복ToolStripMenuItem_Click", f, EventArgs.Empty)
         Assert.Equal({"조현병", "김의사", "이간호", ""}, {f.txtDiagnosis.Text, f.txtEfindicator.Text, f.txtEfperformer.Text, CellX(f.sprRecord.Sheets(0), 0, "사유").Text})
         Assert.True(f.dtpRlYmd.IsEmpty)
@@ -253,13 +254,20 @@ Public Class RestraintTests
     End Sub
 
     <Fact>
-    Public Sub StoredRecord_ReadsAge_AndPrintFindsMonitoringSignature()
+    Public Sub StoredRecord_ReadsAge_AndPrintFindsMonitoringSignature_AndMarksTheKind()
         Dim f = Open()
         f.EMRSignImage = New Bitmap(4, 4)
         TestDb.Exec("INSERT INTO restraintmonitoring (rrm_rrauto, rrm_writersign, rrm_dc) VALUES (9, '', '0')")
         Dim auto = SaveNew(f)
         Dim dt = My_SELECT(myCon, "SELECT * FROM restraint", WSREC.DBDir)
-        Assert.Equal("46", CStr(New clsPsyTheraphy().psyRDataReadFromDR(dt.Rows(0)).Age))
+        Dim psy As New clsPsyTheraphy, spr As New FarPoint.Win.Spread.FpSpread
+        Assert.Equal("46", CStr(psy.psyRDataReadFromDR(dt.Rows(0)).Age))
         Assert.NotEqual("", Run(f, "PrintSign", "rrmWriter", CStr(auto)) & "")
+
+        spr.Sheets.Add(New FarPoint.Win.Spread.SheetView)
+        psy.PsyTheraphyFormLoad(spr, 0, psy.psyRDataReadFromDR(dt.Rows(0)))
+        Dim mark = Function(tag As String) CType(New ImageConverter().ConvertTo(spr.Sheets(0).GetCellFromTag(Nothing, tag).Value, GetType(Byte())), Byte())
+        Assert.Equal(mark("격리"), mark("격리+강박"))
+        Assert.NotEqual(mark("격리"), mark("강박"))
     End Sub
 End Class

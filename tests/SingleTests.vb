@@ -206,6 +206,15 @@ Public Class SingleTests
     End Sub
 
     <Fact>
+    Public Sub AllKinds_ListsEachSessionOnce()
+        Dim f = Open()
+        Run(f, "sprList_CellDoubleClick", f.sprList, Click(f.sprList, 0))
+        Assert.Equal(1, Headers(f).Count)
+        f.chkHistoryAll_Gubun.Checked = True
+        Assert.Equal(2, Headers(f).Count)
+    End Sub
+
+    <Fact>
     Public Sub ALookedUpPatient_AfterAnother_GetsTheirWholeHistory()
         Session("NN001", "20241105", "0900", "0910", "첫 면담", "00000102")
         Dim f = Open()

@@ -62,14 +62,14 @@ Namespace cspDrawPrint
                           ByVal align As String, ByVal padX As Single, ByVal padY As Single, ByVal brush As Brush,
                           ByVal maxLines As Integer, ByVal wrap As Boolean, ByVal lineSpace As Single)
             Dim r = Rect(left + padX, top + padY, right, bottom)
-            Using sf As New StringFormat
+            Using sf As New StringFormat(StringFormatFlags.NoClip)
                 Select Case UCase(align)
                     Case "C" : sf.Alignment = StringAlignment.Center
                     Case "R" : sf.Alignment = StringAlignment.Far
                     Case Else : sf.Alignment = StringAlignment.Near
                 End Select
                 sf.LineAlignment = StringAlignment.Center
-                If Not wrap AndAlso maxLines <> -1 Then sf.FormatFlags = StringFormatFlags.NoWrap
+                If Not wrap AndAlso maxLines <> -1 Then sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.NoWrap
                 g.DrawString(If(text, ""), curFont, If(brush, Brushes.Black), r, sf)
             End Using
         End Sub

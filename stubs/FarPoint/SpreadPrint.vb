@@ -230,7 +230,7 @@ Namespace FarPoint.Win.Spread
             Dim lines = HeaderLines()
             For Each l In lines
                 Dim lh = l.Font.SizeInPoints * 96 / 72 * 1.4F
-                Using sf As New StringFormat With {.Alignment = l.Align}
+                Using sf As New StringFormat(StringFormatFlags.NoClip) With {.Alignment = l.Align}
                     g.DrawString(l.Text, PixelFont(l.Font), Brushes.Black, New RectangleF(area.X, area.Y, area.Width, lh), sf)
                 End Using
                 area.Y += lh
