@@ -15,6 +15,12 @@ Namespace cspDrawPrint
 
         Public Sub Set_Position(ByVal e As PrintPageEventArgs, ByVal columns As Integer, ByVal rows As Integer, ByVal offsetX As Single, ByVal offsetY As Single)
             g = e.Graphics
+            ' Mono's printer places text in points whatever the page unit, so on the printer's own Graphics the
+            ' display units (1/100 inch) are set as points.
+            If g.DpiX = e.PageSettings.PrinterResolution.X Then
+                g.PageUnit = GraphicsUnit.Point
+                g.Transform = New Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+            End If
             cw = e.PageBounds.Width / columns
             rh = e.PageBounds.Height / rows
             ox = offsetX * cw
@@ -62,14 +68,14 @@ Namespace cspDrawPrint
                           ByVal align As String, ByVal padX As Single, ByVal padY As Single, ByVal brush As Brush,
                           ByVal maxLines As Integer, ByVal wrap As Boolean, ByVal lineSpace As Single)
             Dim r = Rect(left + padX, top + padY, right, bottom)
-            Using sf As New StringFormat(StringFormatFlags.NoClip)
+            Using sf As New StringFormat
                 Select Case UCase(align)
                     Case "C" : sf.Alignment = StringAlignment.Center
                     Case "R" : sf.Alignment = StringAlignment.Far
                     Case Else : sf.Alignment = StringAlignment.Near
                 End Select
                 sf.LineAlignment = StringAlignment.Center
-                If Not wrap AndAlso maxLines <> -1 Then sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.NoWrap
+                If Not wrap AndAlso maxLines <> -1 Then sf.FormatFlags = StringFormatFlags.NoWrap
                 g.DrawString(If(text, ""), curFont, If(brush, Brushes.Black), r, sf)
             End Using
         End Sub

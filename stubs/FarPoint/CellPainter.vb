@@ -105,10 +105,10 @@ Namespace FarPoint.Win.Spread
                     textRect.Width -= st.TextIndent * 4
                 End If
                 If text <> "" Then
-                    Using sf As New StringFormat(StringFormatFlags.NoClip)
+                    Using sf As New StringFormat()
                         sf.Alignment = ToStringAlignment(st.HAlign, IsNumeric(st.Value) AndAlso Not TypeOf st.Value Is String)
                         sf.LineAlignment = ToLineAlignment(st.VAlign)
-                        If Not Wraps(ct) Then sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.NoWrap
+                        If Not Wraps(ct) Then sf.FormatFlags = StringFormatFlags.NoWrap
                         sf.Trimming = StringTrimming.None
                         Using b As New SolidBrush(fore)
                             g.DrawString(text, font, b, textRect, sf)

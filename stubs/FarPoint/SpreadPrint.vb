@@ -223,14 +223,21 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         ''' <summary>Draws the next page; returns True while more pages follow.</summary>
-        Friend Function PrintPage(g As Graphics, marginBounds As RectangleF) As Boolean
-            g.PageUnit = GraphicsUnit.Pixel
-            g.ScaleTransform(g.DpiX / 96.0F, g.DpiY / 96.0F)
+        Friend Function PrintPage(g As Graphics, marginBounds As RectangleF, Optional toPrinter As Boolean = False) As Boolean
+            If toPrinter Then
+                ' Mono's printer places text in points whatever the page unit, so the 1/96-inch units are set as
+                ' points there; its Graphics keeps the transform from page to page, so it is set, not multiplied.
+                g.PageUnit = GraphicsUnit.Point
+                g.Transform = New Drawing2D.Matrix(0.75F, 0, 0, 0.75F, 0, 0)
+            Else
+                g.PageUnit = GraphicsUnit.Pixel
+                g.ScaleTransform(g.DpiX / 96.0F, g.DpiY / 96.0F)
+            End If
             Dim area = New RectangleF(marginBounds.X * 0.96F, marginBounds.Y * 0.96F, marginBounds.Width * 0.96F, marginBounds.Height * 0.96F)
             Dim lines = HeaderLines()
             For Each l In lines
                 Dim lh = l.Font.SizeInPoints * 96 / 72 * 1.4F
-                Using sf As New StringFormat(StringFormatFlags.NoClip) With {.Alignment = l.Align}
+                Using sf As New StringFormat With {.Alignment = l.Align}
                     g.DrawString(l.Text, PixelFont(l.Font), Brushes.Black, New RectangleF(area.X, area.Y, area.Width, lh), sf)
                 End Using
                 area.Y += lh
@@ -369,7 +376,7 @@ Namespace FarPoint.Win.Spread
                 doc.DefaultPageSettings.Landscape = info.Orientation = PrintOrientation.Landscape
                 doc.DefaultPageSettings.Margins = New Margins(info.Margin.Left, info.Margin.Right, info.Margin.Top, info.Margin.Bottom)
                 AddHandler doc.BeginPrint, Sub() printer.BeginPrint()
-                AddHandler doc.PrintPage, Sub(s, e) e.HasMorePages = printer.PrintPage(e.Graphics, e.MarginBounds)
+                AddHandler doc.PrintPage, Sub(s, e) e.HasMorePages = printer.PrintPage(e.Graphics, e.MarginBounds, True)
                 doc.Print()
             End Using
         End Sub
