@@ -208,6 +208,8 @@ Partial Public Class frmGTheraphy
         If Trim(sGroup) <> "" Then
             sQuery &= $" INNER JOIN patientgroup ON it_auto = pg_itauto 
                 AND pg_psygubun = '{psyGubun}' AND pg_ymd <= '{ymd}' 
+                AND pg_ymd = (SELECT MAX(p2.pg_ymd) FROM patientgroup p2 WHERE p2.pg_itauto = it_auto 
+                AND p2.pg_psygubun = '{psyGubun}' AND p2.pg_ymd <= '{ymd}' AND p2.pg_dc <> '1') 
                 AND pg_group = '{MySqlHelper.EscapeString(sGroup)}' AND pg_dc <> '1' "
         End If
         ' A patient counts on the date when the admission and chart start on or before it. The

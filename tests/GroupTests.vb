@@ -59,6 +59,8 @@ Public Class GroupTests
 
     <Fact>
     Public Sub Open_ListsTheDaysPatients_ByGroup_AndFindsOne()
+        ' 김영희 was in G1 and moved to G2 before the day.
+        TestDb.Exec("INSERT INTO patientgroup (pg_itauto, pg_psygubun, pg_ymd, pg_group, pg_groupname, pg_dc) VALUES (2, 'NN021', '20241101', 'G1', '사회기술', '0'), (2, 'NN021', '20241120', 'G2', '미술', '0')")
         Dim f = Open()
         Assert.Equal("일반집단정신치료 기록지", f.Text)
         Assert.Equal("2", f.txtCount.Text)
