@@ -271,7 +271,7 @@ Partial Public Class frmGTheraphy
         Dim sql As String
 
         sql = " SELECT * FROM psygrouptherapy "
-        sql = sql & " WHERE pg_auto = " & _selectedPgAuto & " "
+        sql = sql & " WHERE pg_auto = " & SelectedPgAuto & " "
         Dim mDs As DataTable
 
         mDs = My_SELECT(myCon, sql, WSREC.DBDir)
