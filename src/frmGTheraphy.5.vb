@@ -174,7 +174,7 @@ Partial Public Class frmGTheraphy
                    "pg_persons = @Persons, " + vbCrLf + "        " +
                    "pg_update = DATE_FORMAT(now(),'%Y%m%d%H%i%s'), " + vbCrLf + "        " +
                    "pg_updateuser = @Updateuser, "
-            If Trim(PJINCHAL) <> "" And Trim(pgR.docUser) <> "" Then
+            If Trim(PJINCHAL) <> "" And Trim(dr.Docuser) <> "" Then
                 sSql += " pg_docdate = DATE_FORMAT(now(),'%Y%m%d%H%i%s'), " + vbCrLf + "              " +
                         "pg_docuser = @Docuser, " + vbCrLf + "              " +
                         "pg_upsign = '" + SqlText(upSign) + "', " + vbCrLf + "              " +
@@ -208,7 +208,7 @@ Partial Public Class frmGTheraphy
             dr.Groupname = pgR.groupName
             dr.Place = pgR.Place : dr.Host = pgR.Host : dr.Assistant = pgR.Assistant : dr.Program = pgR.Program
             dr.Theme = pgR.Theme : dr.Content = pgR.Content : dr.Contentrtf = pgR.ContentRTF : dr.Persons = pgR.Persons
-            dr.Username = gUsrR.ID : dr.Docdate = "" : dr.Docuser = gUsrR.ID
+            dr.Username = gUsrR.ID : dr.Docdate = If(Trim(PJINCHAL) <> "", pgR.docDate, "") : dr.Docuser = gUsrR.ID
             If EMRSignAuto IsNot Nothing Then dr.Insign = System.Text.Encoding.UTF8.GetBytes(EMRSignAuto)
             psSign = EMRSignAuto
             If EMRDocSignAuto IsNot Nothing Then dr.Docsign = System.Text.Encoding.UTF8.GetBytes(EMRDocSignAuto)

@@ -120,6 +120,22 @@ Public Class GroupTests
     End Sub
 
     <Fact>
+    Public Sub ADoctorsSave_StampsTheDoctorDate_NewAndUpdated()
+        PJINCHAL = "01"
+        Try
+            Dim f = Open()
+            Save(f, True, "1000", "1100")
+            Assert.NotEqual("", TestDb.Scalar("SELECT pg_docdate FROM psygrouptherapy"))
+            TestDb.Exec("UPDATE psygrouptherapy SET pg_docdate = '', pg_docuser = ''")
+            Reopen(f)
+            Save(f, True, "1000", "1100", False)
+            Assert.Equal("doc1", TestDb.Scalar("SELECT pg_docuser FROM psygrouptherapy WHERE pg_docdate <> ''"))
+        Finally
+            PJINCHAL = ""
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SavingWithoutPatients_IsRefused()
         Dim f = Open()
         Save(f, True, "1000", "1100", False)
