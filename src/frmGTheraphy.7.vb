@@ -141,6 +141,8 @@ Partial Public Class frmGTheraphy
         End If
 
         AddHandler Pd.PrintPage, AddressOf GroupTheraphyPrint
+        Pd.Print()
+        Pd.Dispose()
     End Sub
 
     ''' <summary>
@@ -297,6 +299,7 @@ Partial Public Class frmGTheraphy
             End If
         End If
 
+        SearchForm.Dispose()
         SearchForm = Nothing
     End Sub
 

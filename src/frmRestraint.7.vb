@@ -348,6 +348,7 @@ Partial Public Class frmRestraint
         ' Places the search dialog so that its right edge sits at the mouse pointer.
         oSub.SetDesktopLocation(MousePosition.X - oSub.Size.Width, MousePosition.Y)
         oSub.ShowDialog()
+        oSub.Dispose()
 
         ' A blank selection leaves the reason text unchanged. Otherwise the selection replaces
         ' empty text or is appended on a new line.
@@ -379,6 +380,7 @@ Partial Public Class frmRestraint
         oSub.lblTitle.Text = "연장 이유 코드조회"
         oSub.SetDesktopLocation(MousePosition.X - oSub.Size.Width, MousePosition.Y)
         oSub.ShowDialog()
+        oSub.Dispose()
 
         ' Same rule as for R1: blank means no change, otherwise append on a new line.
         If Trim(oSub.retMessage) = "" Then Exit Sub

@@ -556,6 +556,7 @@ Partial Public Class frmSTheraphy
             End If
         End If
 
+        frmD.Dispose()
         frmD = Nothing
     End Sub
 
