@@ -110,7 +110,7 @@ Partial Public Class frmGTheraphy
 
             ' When several rows match, the last one's signature is used.
             For Each j As SignData In SignList
-                jyInsign = System.Text.Encoding.UTF8.GetString(j.jyInsign)
+                jyInsign = If(j.jyInsign Is Nothing, "", System.Text.Encoding.UTF8.GetString(j.jyInsign))
             Next
 
             Try
@@ -122,6 +122,7 @@ Partial Public Class frmGTheraphy
                 End If
             Catch ex As Exception
                 ' psysingletherapy 중 사인이 없는 데이터에 한해 사인 복사 (2024.06.14)
+                Throw
             End Try
 
         End If
