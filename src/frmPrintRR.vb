@@ -321,7 +321,7 @@ Public Class frmPrintRR
             BorderSet(Sv, 8, 12, 15, 12, Nothing, True, False, False, False)
             BorderSet(Sv, 8, 16, 15, 16, Nothing, True, False, False, False)
             BorderSet(Sv, 8, 21, 15, 21, Nothing, True, False, False, False)
-            BorderSet(Sv, 8, 25, 15, 21, Nothing, True, False, False, False)
+            BorderSet(Sv, 8, 25, 15, 25, Nothing, True, False, False, False)
             BorderSet(Sv, 8, 30, 15, 30, Nothing, True, False, False, False)
             BorderSet(Sv, 8, 33, 15, 33, Nothing, True, False, False, False)
 
@@ -402,7 +402,7 @@ Public Class frmPrintRR
         If Spread Is Nothing Then
             Spread = New FpSpread
             Spread.Sheets.Add(New SheetView)
-            nSheet = 1
+            nSheet = 0
         End If
         Dim Sv As SheetView = Spread.Sheets(nSheet)
         Dim gl As New GridLine(GridLineType.None)
@@ -844,8 +844,8 @@ Public Class frmPrintRR
 
             BorderSet(Sv, 50, 1, 50, 36, Nothing, False, False, False, True)
             BorderSet(Sv, 51, 1, 55, 1, Nothing, True, False, False, False)
-            BorderSet(Sv, 51, 37, 56, 37, Nothing, True, False, False, False)
-            BorderSet(Sv, 56, 1, 55, 36, Nothing, False, False, False, True)
+            BorderSet(Sv, 51, 37, 55, 37, Nothing, True, False, False, False)
+            BorderSet(Sv, 55, 1, 55, 36, Nothing, False, False, False, True)
         End With
 
         ' Fills sheet 0 and prints it with the record settings, then prints spread2 with the
@@ -1099,7 +1099,7 @@ Public Class frmPrintRR
             For Each dr1 As DataRow In dt.Rows
                 InfoSet(Sv, "날짜" & i) = dr1("rrm_etc1")
                 '시간포맷(23:00)
-                If psyRM.RRM_wrtime = "" Then
+                If dr1("rrm_wrtime").ToString() = "" Then
                     InfoSet(Sv, "시간" & i) = ""
                 Else
                     InfoSet(Sv, "시간" & i) = Strings.Left(dr1("rrm_wrtime"), 2) & ":" & Mid(dr1("rrm_wrtime"), 3, 2)
