@@ -486,6 +486,7 @@ Partial Class frmRestraint
         Me.sprRecord_Sheet1.Columns.Get(6).Visible = False
         Me.sprRecord_Sheet1.Columns.Get(7).Label = "nsAuto"
         Me.sprRecord_Sheet1.Columns.Get(7).Tag = "nsAuto"
+        Me.sprRecord_Sheet1.Columns.Get(7).Visible = False
         CType(Me.sprRecord_Sheet1.DefaultStyle, GrapeCity.Spreadsheet.Win.BaseStyleInfo).BackColor = System.Drawing.Color.Empty
         CType(Me.sprRecord_Sheet1.DefaultStyle, GrapeCity.Spreadsheet.Win.BaseStyleInfo).ForeColor = System.Drawing.Color.Empty
         CType(Me.sprRecord_Sheet1.DefaultStyle, GrapeCity.Spreadsheet.Win.BaseStyleInfo).Locked = False
