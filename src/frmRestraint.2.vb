@@ -174,7 +174,7 @@ Partial Public Class frmRestraint
             cmbListSearch.Enabled = True
             Call ComboSet_Ward1(cmbListSearch, 0, True)
 
-            If Trim(mUsrR.Bu) = "11" Then
+            If Trim(mUsrR.Bu) = "11" AndAlso mUsrR.Jinchal = "00" Then
                 If mUsrR.Jinchal = "00" Then
                     cmbListSearch.Text = "000 전체"
                 Else
