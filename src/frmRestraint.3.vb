@@ -36,6 +36,11 @@ Partial Public Class frmRestraint
             Call My_EXECUTE(myCon, SQL, WSREC.DBDir)
             SQL = Nothing
 
+            SQL = String.Format(" SELECT rrm_etc2 FROM restraintmonitoring WHERE rrm_chart = '{0}' AND rrm_dc <> '1' ", MySqlHelper.EscapeString(RR.Chart & ""))
+            For Each R As DataRow In My_SELECT(myCon, SQL, WSREC.DBDir).Rows
+                If Not String.IsNullOrEmpty(R("rrm_etc2") & "") Then Call nsDel(R("rrm_etc2"))
+            Next
+
             SQL = String.Format(" UPDATE restraintmonitoring SET rrm_dc = '1', rrm_dcuser = '{0}', rrm_dcdate = DATE_FORMAT(now(),'%Y%m%d%H%i%s') WHERE rrm_chart = '{1}' ", MySqlHelper.EscapeString(mUsrR.ID & ""), MySqlHelper.EscapeString(RR.Chart & ""))
             Call My_EXECUTE(myCon, SQL, WSREC.DBDir)
 
@@ -94,7 +99,7 @@ Partial Public Class frmRestraint
             If dt.Rows.Count Then
                 For Each R As DataRow In dt.Rows
                     ' Monitoring rows with no linked rrm_etc2 value are skipped.
-                    If Not String.IsNullOrEmpty(R("rrm_etc2")) Then
+                    If Not String.IsNullOrEmpty(R("rrm_etc2") & "") Then
                         Call nsDel(R("rrm_etc2"))
                     End If
                 Next
