@@ -119,6 +119,7 @@ Partial Public Class frmRestraint
             If Not pb_efisign.Image Is Nothing Then
                 Dim bmp As New Bitmap(pb_efisign.Image)
                 RR.efiSignByte = ImageToBytes(bmp, System.Drawing.Imaging.ImageFormat.Png)
+                bmp.Dispose()
                 RR.efiSign = modCommon.Blob_To_Str(RR.efiSignByte)
             Else
                 RR.efiSign = "''"
@@ -127,6 +128,7 @@ Partial Public Class frmRestraint
             If Not pb_efpSign.Image Is Nothing Then
                 Dim bmp As New Bitmap(pb_efpSign.Image)
                 RR.efpSignByte = ImageToBytes(bmp, System.Drawing.Imaging.ImageFormat.Png)
+                bmp.Dispose()
                 RR.efpSign = modCommon.Blob_To_Str(RR.efpSignByte)
             Else
                 RR.efpSign = "''"
@@ -149,6 +151,7 @@ Partial Public Class frmRestraint
             If Not pb_RliSign.Image Is Nothing Then
                 Dim bmp As New Bitmap(pb_RliSign.Image)
                 RR.rliSignByte = ImageToBytes(bmp, System.Drawing.Imaging.ImageFormat.Png)
+                bmp.Dispose()
                 RR.rliSign = modCommon.Blob_To_Str(RR.rliSignByte)
             Else
                 RR.rliSign = "''"
@@ -156,6 +159,7 @@ Partial Public Class frmRestraint
             If Not pb_RlpSign.Image Is Nothing Then
                 Dim bmp As New Bitmap(pb_RlpSign.Image)
                 RR.rlpSignByte = ImageToBytes(bmp, System.Drawing.Imaging.ImageFormat.Png)
+                bmp.Dispose()
                 RR.rlpSign = modCommon.Blob_To_Str(RR.rlpSignByte)
             Else
                 RR.rlpSign = "''"
@@ -308,6 +312,7 @@ Partial Public Class frmRestraint
                             If Not EMRSignImage Is Nothing Then
                                 Dim bmp As New Bitmap(EMRSignImage)
                                 RR.RRMWriterByte = ImageToBytes(bmp, System.Drawing.Imaging.ImageFormat.Png)
+                                bmp.Dispose()
                                 strComment = modCommon.Blob_To_Str(RR.RRMWriterByte)
                                 RR.RRMWriterSign = strComment
                             Else
@@ -407,6 +412,7 @@ Partial Public Class frmRestraint
             If Not pb_efisign.Image Is Nothing Then
                 Dim bmp As New Bitmap(pb_efisign.Image)
                 RR.efiSignByte = ImageToBytes(bmp, System.Drawing.Imaging.ImageFormat.Png)
+                bmp.Dispose()
                 RR.efiSign = modCommon.Blob_To_Str(RR.efiSignByte)
             Else
                 RR.efiSign = "''"
@@ -415,6 +421,7 @@ Partial Public Class frmRestraint
             If Not pb_efpSign.Image Is Nothing Then
                 Dim bmp As New Bitmap(pb_efpSign.Image)
                 RR.efpSignByte = ImageToBytes(bmp, System.Drawing.Imaging.ImageFormat.Png)
+                bmp.Dispose()
                 RR.efpSign = modCommon.Blob_To_Str(RR.efpSignByte)
             Else
                 RR.efpSign = "''"
@@ -437,6 +444,7 @@ Partial Public Class frmRestraint
             If Not pb_RliSign.Image Is Nothing Then
                 Dim bmp As New Bitmap(pb_RliSign.Image)
                 RR.rliSignByte = ImageToBytes(bmp, System.Drawing.Imaging.ImageFormat.Png)
+                bmp.Dispose()
                 RR.rliSign = modCommon.Blob_To_Str(RR.rliSignByte)
             Else
                 RR.rliSign = "''"
@@ -444,6 +452,7 @@ Partial Public Class frmRestraint
             If Not pb_RlpSign.Image Is Nothing Then
                 Dim bmp As New Bitmap(pb_RlpSign.Image)
                 RR.rlpSignByte = ImageToBytes(bmp, System.Drawing.Imaging.ImageFormat.Png)
+                bmp.Dispose()
                 RR.rlpSign = modCommon.Blob_To_Str(RR.rlpSignByte)
             Else
                 RR.rlpSign = "''"
@@ -609,6 +618,7 @@ Partial Public Class frmRestraint
                             Dim o As Image = DirectCast(.Cells(i, .Columns("서명").Index).Value, Image)
                             Dim bmp As New Bitmap(o)
                             RR.RRMWriterByte = ImageToBytes(bmp, System.Drawing.Imaging.ImageFormat.Png)
+                            bmp.Dispose()
                             strComment = modCommon.Blob_To_Str(RR.RRMWriterByte)
                             RR.RRMWriterSign = strComment
                         Else
