@@ -140,12 +140,16 @@ Partial Public Class frmRestraint
                 txtEfindicator.Text = RR.efindicator
                 txtEfperformer.Text = RR.efperformer
                 If Not efiSignHex = "" Then
-                    Dim img As New Drawing.Bitmap(ImgLoad(Hex_To_Bytes(efiSignHex)))
+                    Dim srcImg As Drawing.Image = ImgLoad(Hex_To_Bytes(efiSignHex))
+                    Dim img As New Drawing.Bitmap(srcImg)
+                    srcImg.Dispose()
                     pb_efisign.Image = img
                 End If
 
                 If Not efpSignHex = "" Then
-                    Dim img As New Drawing.Bitmap(ImgLoad(Hex_To_Bytes(efpSignHex)))
+                    Dim srcImg As Drawing.Image = ImgLoad(Hex_To_Bytes(efpSignHex))
+                    Dim img As New Drawing.Bitmap(srcImg)
+                    srcImg.Dispose()
                     pb_efpSign.Image = img
                 End If
 
@@ -156,12 +160,16 @@ Partial Public Class frmRestraint
                 txtRlindicator.Text = RR.rlindicator
                 txtRlperformer.Text = RR.rlperformer
                 If Not rliSignHex = "" Then
-                    Dim img As New Drawing.Bitmap(ImgLoad(Hex_To_Bytes(rliSignHex)))
+                    Dim srcImg As Drawing.Image = ImgLoad(Hex_To_Bytes(rliSignHex))
+                    Dim img As New Drawing.Bitmap(srcImg)
+                    srcImg.Dispose()
                     pb_RliSign.Image = img
                 End If
 
                 If Not rlpSignHex = "" Then
-                    Dim img As New Drawing.Bitmap(ImgLoad(Hex_To_Bytes(rlpSignHex)))
+                    Dim srcImg As Drawing.Image = ImgLoad(Hex_To_Bytes(rlpSignHex))
+                    Dim img As New Drawing.Bitmap(srcImg)
+                    srcImg.Dispose()
                     pb_RlpSign.Image = img
                 End If
                 txtRlpp1.Text = RR.rlparticipant1
@@ -340,7 +348,9 @@ Partial Public Class frmRestraint
                             If WSREC.Setup30 = "N" Or (WSREC.Setup30 = "Y" And WSREC.Setup240 = "Y") Then
 
                                 If Not RRMSignHex = "" Then
-                                    Dim img As New Drawing.Bitmap(ImgLoad(Hex_To_Bytes(RRMSignHex)))
+                                    Dim srcImg As Drawing.Image = ImgLoad(Hex_To_Bytes(RRMSignHex))
+                                    Dim img As New Drawing.Bitmap(srcImg)
+                                    srcImg.Dispose()
                                     Dim celltype As New FarPoint.Win.Spread.CellType.ImageCellType
                                     Dim cimg As Image = img
                                     celltype.Style = FarPoint.Win.RenderStyle.Proportional
