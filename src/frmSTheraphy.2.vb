@@ -392,14 +392,14 @@ Partial Public Class frmSTheraphy
         mySql &= vbLf & " ps_canceluser = '" & CurrentUser.ID & "', "
         mySql &= vbLf & " ps_dcsign = '" & EMRSignAuto & "', "
         mySql &= vbLf & " ps_dccert = '' "
-        mySql &= vbLf & " WHERE ps_auto = " & mySingleRecord.Auto & " "
+        mySql &= vbLf & " WHERE ps_auto = " & psAuto & " "
 
         My_EXECUTE(myCon, mySql, WSREC.DBDir)
 
-        Dim mycKey As New Cert.RequestKey(CLng(mySingleRecord.Auto))
+        Dim mycKey As New Cert.RequestKey(CLng(psAuto))
 
         If clsCert.RequestE(CurrentUser, SaveLogKind.Psy, Me.ReqKind, mycKey, Nothing, Nothing) Then
-            Me.UpdateCert(CLng(mySingleRecord.Auto))
+            Me.UpdateCert(CLng(psAuto))
         End If
     End Sub
     ''' <summary>
