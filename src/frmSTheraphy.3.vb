@@ -326,7 +326,7 @@ Partial Public Class frmSTheraphy
             If Trim(PJinchal) <> "" And Trim(psR.docUser) <> "" Then
                 SqlStmt = SqlStmt & " ps_docdate = DATE_FORMAT(now(),'%Y%m%d%H%i%s'), "
                 SqlStmt = SqlStmt & " ps_docuser = '" & SqlString(CurrentUser.ID) & "', "
-                SqlStmt = SqlStmt & " ps_upsign = '" & SqlString(EMRDocSignAuto) & "', "
+                SqlStmt = SqlStmt & " ps_docsign = '" & SqlString(EMRDocSignAuto) & "', "
                 SqlStmt = SqlStmt & " ps_doccert = '" & SqlString(psR.docCert) & "', "
             End If
             SqlStmt = SqlStmt & " ps_upsign = '" & SqlString(EMRSignAuto) & "', "

@@ -163,6 +163,17 @@ Public Class SingleTests
     End Sub
 
     <Fact>
+    Public Sub AWrittenNote_SavedAgainByTheDoctor_TakesTheDoctorsSign()
+        Dim f = Open()
+        Save(f, 0, "1030", "1040")
+        f.tabList.SelectedTabIndex = 1
+        Run(f, "sprList2_CellDoubleClick", f.sprList2, Click(f.sprList2, 0))
+        GetType(frmSTheraphy).GetField("EMRDocSignAuto", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, "202412000002")
+        Run(f, "PsySuperSave", False)
+        Assert.Equal("202412000002", Text.Encoding.UTF8.GetString(TestDb.Scalar("SELECT ps_docsign FROM psysingletherapy WHERE ps_stime = '1030'")))
+    End Sub
+
+    <Fact>
     Public Sub DeletingFromTheWrittenList_WorksWhileTheConsultSheetIsOpen()
         Dim f = Open()
         Save(f, 0, "1030", "1040")
