@@ -1438,10 +1438,12 @@ Module modPsyTheraphy
             Exit Function
         End If
 
-        esNumber = System.Text.Encoding.Default.GetString(esRs.Rows(0)(0))
+        If IsDBNull(esRs.Rows(0)(0)) Then
+            EMRSignRead = Nothing
+            Exit Function
+        End If
 
-        esDB = "emrsign" & Strings.Left(esNumber, 4)
-        esAuto = Mid(esNumber, 7)
+        esNumber = System.Text.Encoding.Default.GetString(esRs.Rows(0)(0))
 
         img = Nothing
 
@@ -1454,6 +1456,9 @@ Module modPsyTheraphy
             EMRSignRead = Nothing
             Exit Function
         End If
+
+        esDB = "emrsign" & Strings.Left(esNumber, 4)
+        esAuto = Mid(esNumber, 7)
 
         Sql = " SELECT es_sign FROM " & esDB & " "
         Sql = Sql & " WHERE es_auto = " & esAuto & " "
@@ -1866,7 +1871,7 @@ Module modPsyTheraphy
 
     End Sub
 
-    Function wjBirthSeek(ByVal Chart As String, Optional ByVal Sex As String = "") As String
+    Function wjBirthSeek(ByVal Chart As String, Optional ByRef Sex As String = "") As String
 
         Dim wjRs As DataTable
         Dim SqlStr As String
@@ -2401,6 +2406,7 @@ Module modPsyTheraphy
         rrRs.Dispose()
 
         If StayCheck Then
+            psyMessagelist.Clear()
             SqlStr = $"
                 SELECT sol_index,
                        CONCAT(sol_symd, RPAD(sol_stime, 6, '0')) sdate,
@@ -2567,7 +2573,7 @@ Module modPsyTheraphy
             "             WHERE con_chart = @Chart" & vbCrLf &
             "             AND con_ibymd = @Ibymd" & vbCrLf &
             "             AND con_saup = @Saup" & vbCrLf &
-            "             AND (con_ymd >= @Ymd AND con_end <= @Ymd)" & vbCrLf &
+            "             AND (con_ymd <= @Ymd AND con_end >= @Ymd)" & vbCrLf &
             "             AND con_gubun in ('1', '9')" & vbCrLf &
             "             AND con_dc <> '1' "
 
