@@ -175,15 +175,7 @@ Partial Public Class frmRestraint
             Call ComboSet_Ward1(cmbListSearch, 0, True)
 
             If Trim(mUsrR.Bu) = "11" AndAlso mUsrR.Jinchal = "00" Then
-                If mUsrR.Jinchal = "00" Then
-                    cmbListSearch.Text = "000 전체"
-                Else
-                    cmbListSearch.Text = mUsrR.Jinchal & " " & bsBaseNameSeek("1", mUsrR.Jinchal)
-                End If
-                If Val(mUsrR.Jinchal) <> "00" Then
-                    cmbListSearch.Enabled = False
-                End If
-
+                cmbListSearch.Text = "000 전체"
             Else
                 If cmbListSearch.Items.Count > 0 Then cmbListSearch.SelectedIndex = 0
             End If

@@ -396,10 +396,10 @@ Partial Public Class frmSTheraphy
 
         My_EXECUTE(myCon, mySql, WSREC.DBDir)
 
-        Dim mycKey As New Cert.RequestKey(CLng(psAuto))
+        Dim mycKey As New Cert.RequestKey(psAuto)
 
         If clsCert.RequestE(CurrentUser, SaveLogKind.Psy, Me.ReqKind, mycKey, Nothing, Nothing) Then
-            Me.UpdateCert(CLng(psAuto))
+            Me.UpdateCert(psAuto)
         End If
     End Sub
     ''' <summary>
