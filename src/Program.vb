@@ -37,25 +37,25 @@ Module Program
             Exit Sub
         End If
 
-        Dim a = Function(i As Integer) If(args.Length > i, args(i), "")
+        Dim arg = Function(i As Integer) If(args.Length > i, args(i), "")
         Dim today = Format(Date.Now, "yyyyMMdd")
         Dim psy As New clsPsyTheraphy
         Select Case LCase(args(1))
             Case "restraint"
-                Dim p = Patient(a(2))
-                psy.RestraintLoad(user, a(2), p("suname"), p("ibymd"), p("sex"), p("age"), user.Jinchal, SearchDate:=If(a(3) = "", today, a(3)))
+                Dim p = Patient(arg(2))
+                psy.RestraintLoad(user, arg(2), p("suname"), p("ibymd"), p("sex"), p("age"), user.Jinchal, SearchDate:=If(arg(3) = "", today, arg(3)))
             Case "single"
-                psy.SingleTheraphyLoad(user, "", UCase(a(2)), user.Jinchal, If(a(3) = "", today, a(3)), If(a(4) = "", "1", a(4)), a(5))
+                psy.SingleTheraphyLoad(user, "", UCase(arg(2)), user.Jinchal, If(arg(3) = "", today, arg(3)), If(arg(4) = "", "1", arg(4)), arg(5))
             Case "group"
-                psy.EMRSocialWorkLoad(UCase(a(2)), user, tPJinchal:=user.Jinchal)
+                psy.EMRSocialWorkLoad(UCase(arg(2)), user, tPJinchal:=user.Jinchal)
             Case "list"
                 psy.EMRSocialWorkLoad("NN000", user, tPJinchal:=user.Jinchal)
             Case "history"
-                Dim p = Patient(a(2))
-                psy.PsyTheraphyHistory(p("saup"), a(2), p("suname"), p("sex"), p("age"), "1", p("ibymd"), p("bscode"), user)
+                Dim p = Patient(arg(2))
+                psy.PsyTheraphyHistory(p("saup"), arg(2), p("suname"), p("sex"), p("age"), "1", p("ibymd"), p("bscode"), user)
             Case "emer"
-                Dim p = Patient(a(2))
-                psy.ShowPsyEmerTreat(user, a(2), If(a(3) = "", today, a(3)), p("yuhyung"), p("jinchal"))
+                Dim p = Patient(arg(2))
+                psy.ShowPsyEmerTreat(user, arg(2), If(arg(3) = "", today, arg(3)), p("yuhyung"), p("jinchal"))
             Case "batchsign"
                 Dim signNo = "", result = ""
                 If Not clsSign.Request(user, today, "정신과 일괄 서명", result, signNo, "", "") Then
@@ -66,7 +66,7 @@ Module Program
             Case "stats"
                 psy.PsyTongGye(user)
             Case "restraintprint"
-                ShowStoredRestraint(psy, a(2))
+                ShowStoredRestraint(psy, arg(2))
             Case Else
                 MessageBox.Show($"'{args(1)}' 는 없는 메뉴입니다.")
                 Exit Sub
