@@ -1,6 +1,57 @@
-Partial Public Class frmGTheraphy
+Partial Class frmGTheraphy
     Inherits DevComponents.DotNetBar.OfficeForm
 
+    Friend WithEvents PnlTitle As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents btnGroup As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnsubCode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnSubGroup As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnPatientSearch As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnTempSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnDel As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnCancel As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnPrint As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnPrinterSet As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnExit As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents MenuBar As DevComponents.DotNetBar.ContextMenuBar
+    Friend WithEvents btnHistory As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnHistoryPrint As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents pnlLeft As Panel
+    Friend WithEvents tabList As DevComponents.DotNetBar.TabControl
+    Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
+    Friend WithEvents TabItem2 As DevComponents.DotNetBar.TabItem
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents sprList As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprList_전체 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprList_진료 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents txtSeek As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cmbSGroup As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cmbSWard As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Splitter1 As Splitter
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents sprTarget As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprTarget_전체 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Splitter2 As Splitter
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtCount As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents dtpYmd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents cmbSort As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents chkNotDuplicate As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents pnlChart As Panel
+    Friend WithEvents pnlBody As Panel
+    Friend WithEvents cmbGroup As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents OptGroup2 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents optGroup1 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents txtContent As DevComponents.DotNetBar.Controls.RichTextBoxEx
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
     Friend WithEvents txtPlace As DevComponents.DotNetBar.Controls.RichTextBoxEx
     Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
     Friend WithEvents txtTheme As DevComponents.DotNetBar.Controls.RichTextBoxEx
