@@ -811,9 +811,9 @@ Partial Class frmRestraint
         Me.sprList_Sheet1.FilterBar.DefaultStyle.Locked = False
         Me.sprList_Sheet1.FilterBarHeaderStyle.BackColor = System.Drawing.Color.Empty
         Me.sprList_Sheet1.FilterBarHeaderStyle.ForeColor = System.Drawing.Color.Empty
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
-        InitializeComponentPart5()
+        InitializeMonitoringTab()
+        InitializeKindsAndReasons()
+        InitializeEffectAndRelease()
+        InitializePatientPanel()
     End Sub
 End Class

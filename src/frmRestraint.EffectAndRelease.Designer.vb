@@ -2,7 +2,7 @@ Partial Class frmRestraint
     Inherits DevComponents.DotNetBar.OfficeForm
 
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeEffectAndRelease()
         Me.lblHjx.ForeColor = System.Drawing.Color.White
         Me.lblHjx.Location = New System.Drawing.Point(182, 42)
         Me.lblHjx.Name = "lblHjx"

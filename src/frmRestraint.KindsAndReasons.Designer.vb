@@ -2,7 +2,7 @@ Partial Class frmRestraint
     Inherits DevComponents.DotNetBar.OfficeForm
 
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeKindsAndReasons()
         Me.sprRecord_Sheet1.Rows.Get(284).Height = 25
         Me.sprRecord_Sheet1.Rows.Get(285).Height = 25
         Me.sprRecord_Sheet1.Rows.Get(286).Height = 25

@@ -5,7 +5,7 @@ Partial Public Class frmRestraint
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart5()
+    Private Sub InitializePatientPanel()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmRestraint))
         Me.txtAge.TabIndex = 6
         Me.LabelX6.BackColor = System.Drawing.Color.White
