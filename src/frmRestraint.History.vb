@@ -140,16 +140,12 @@ Partial Public Class frmRestraint
                 txtEfindicator.Text = RR.efindicator
                 txtEfperformer.Text = RR.efperformer
                 If Not efiSignHex = "" Then
-                    Dim srcImg As Drawing.Image = ImgLoad(Hex_To_Bytes(efiSignHex))
-                    Dim img As New Drawing.Bitmap(srcImg)
-                    srcImg.Dispose()
+                    Dim img = SignBitmap(efiSignHex)
                     pb_efisign.Image = img
                 End If
 
                 If Not efpSignHex = "" Then
-                    Dim srcImg As Drawing.Image = ImgLoad(Hex_To_Bytes(efpSignHex))
-                    Dim img As New Drawing.Bitmap(srcImg)
-                    srcImg.Dispose()
+                    Dim img = SignBitmap(efpSignHex)
                     pb_efpSign.Image = img
                 End If
 
@@ -160,16 +156,12 @@ Partial Public Class frmRestraint
                 txtRlindicator.Text = RR.rlindicator
                 txtRlperformer.Text = RR.rlperformer
                 If Not rliSignHex = "" Then
-                    Dim srcImg As Drawing.Image = ImgLoad(Hex_To_Bytes(rliSignHex))
-                    Dim img As New Drawing.Bitmap(srcImg)
-                    srcImg.Dispose()
+                    Dim img = SignBitmap(rliSignHex)
                     pb_RliSign.Image = img
                 End If
 
                 If Not rlpSignHex = "" Then
-                    Dim srcImg As Drawing.Image = ImgLoad(Hex_To_Bytes(rlpSignHex))
-                    Dim img As New Drawing.Bitmap(srcImg)
-                    srcImg.Dispose()
+                    Dim img = SignBitmap(rlpSignHex)
                     pb_RlpSign.Image = img
                 End If
                 txtRlpp1.Text = RR.rlparticipant1
@@ -348,9 +340,7 @@ Partial Public Class frmRestraint
                             If WSREC.Setup30 = "N" Or (WSREC.Setup30 = "Y" And WSREC.Setup240 = "Y") Then
 
                                 If Not RRMSignHex = "" Then
-                                    Dim srcImg As Drawing.Image = ImgLoad(Hex_To_Bytes(RRMSignHex))
-                                    Dim img As New Drawing.Bitmap(srcImg)
-                                    srcImg.Dispose()
+                                    Dim img = SignBitmap(RRMSignHex)
                                     Dim celltype As New FarPoint.Win.Spread.CellType.ImageCellType
                                     Dim cimg As Image = img
                                     celltype.Style = FarPoint.Win.RenderStyle.Proportional
@@ -489,5 +479,12 @@ Partial Public Class frmRestraint
         chkAlls.Checked = False
 
     End Sub
+
+    ''' <summary>A stored signature (hex) as a bitmap of its own; the image it was copied from is released.</summary>
+    Private Shared Function SignBitmap(ByVal signHex As String) As Drawing.Bitmap
+        Using source = ImgLoad(Hex_To_Bytes(signHex))
+            Return New Drawing.Bitmap(source)
+        End Using
+    End Function
 
 End Class
