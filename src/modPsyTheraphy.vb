@@ -1433,12 +1433,7 @@ Module modPsyTheraphy
 
         Dim esRs = My_SELECT(myCon, Sql)
 
-        If esRs.Rows.Count = 0 Then
-            EMRSignRead = Nothing
-            Exit Function
-        End If
-
-        If IsDBNull(esRs.Rows(0)(0)) Then
+        If esRs.Rows.Count = 0 OrElse IsDBNull(esRs.Rows(0)(0)) Then
             EMRSignRead = Nothing
             Exit Function
         End If
