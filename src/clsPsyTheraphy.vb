@@ -1,4 +1,4 @@
-Imports System.Drawing
+﻿Imports System.Drawing
 Imports System.Data
 Imports System.Data.OleDb
 Imports cspModCommon.modSpread
@@ -140,8 +140,8 @@ Public Class clsPsyTheraphy
             tfrm.EMRSignImage = EMRSignReadID(mUsrR)
         End If
 
-        ' SearchDate must be an eight-digit yyyyMMdd string. The default "" gives "--", which
-        ' Convert.ToDateTime rejects with an exception.
+        ' SearchDate is an eight-digit yyyyMMdd string; without one the form opens on today.
+        If SearchDate = "" Then SearchDate = Format(Date.Now, "yyyyMMdd")
         tfrm.dtpIbdate.Value = Convert.ToDateTime(Left(SearchDate, 4) & "-" & Mid(SearchDate, 5, 2) & "-" & Mid(SearchDate, 7, 2))
         ' The form is shown only when firstSetting returns True.
         If tfrm.firstSetting(mUsrR, Chart, tEMRSignAuto, PJINCHAL) Then tfrm.Show()
