@@ -151,10 +151,18 @@ Partial Public Class frmSTheraphy
         sqlstr += vbLf & " AND ps_cancel <> '1' "
         sqlstr += vbLf & " ORDER BY ps_ymd DESC, ps_stime DESC, ps_gubun "
 
-        ' The row cap grows with RCnt, so each page is 50 sessions plus that offset.
-        sqlstr += vbLf & " LIMIT " & (50 + RCnt)
+        ' The row cap grows with RCnt, so each page is 50 sessions plus that offset. One row more is
+        ' read to see whether the page ends partway through a day.
+        sqlstr += vbLf & " LIMIT " & (50 + RCnt + 1)
 
         Rs = My_SELECT(modCommon.myCon, sqlstr, WSREC.DBDir)
+        ' A day that goes on past the page is left whole to the next page, which reads the days
+        ' before the oldest one shown; a page of one day alone is shown as it is.
+        Dim pageRows = Rs.Rows.Cast(Of DataRow).Take(50 + RCnt).ToList()
+        If Rs.Rows.Count > 50 + RCnt Then
+            Dim nextYmd = Rs.Rows(50 + RCnt)("ps_ymd")
+            If pageRows.Exists(Function(r) r("ps_ymd") <> nextYmd) Then pageRows.RemoveAll(Function(r) r("ps_ymd") = nextYmd)
+        End If
         If Rs.Rows.Count > 0 Then
 
             pnlHistory.Text = "과거력 『" & tpsR.Suname & "-" & tpsR.Chart & "』"
@@ -165,7 +173,7 @@ Partial Public Class frmSTheraphy
                 ' left to the caller, as the tab change does.
                 Dim iRow As Integer = RowCnt
 
-                For Each Row As DataRow In Rs.Rows
+                For Each Row As DataRow In pageRows
                     tpsR2 = psySingleReadFromRs(Row)
 
                     iRow += 1
