@@ -1072,39 +1072,39 @@ Module modPsyTheraphy
                 jrR.Etc12 = Trim(jRow.Etc12)
                 jrR.Etc13 = Trim(jRow.Etc13)
                 jrR.Restrict = jrR.Etc13
-                jrR.Etc14 = Microsoft.VisualBasic.Left(Trim(jrR.Etc14 & ""), 1)
+                jrR.Etc14 = Microsoft.VisualBasic.Left(Trim(jRow.Etc14 & ""), 1)
                 If Trim(jrR.Etc14) < "1" Then jrR.Etc14 = 0
                 jrR.otherCount = jrR.Etc14
-                jrR.otherIndexes = Mid(Trim(jrR.Etc14) & "", 2)
+                jrR.otherIndexes = Mid(Trim(jRow.Etc14) & "", 2)
 
-                jrR.Etc15 = Trim(jrR.Etc15 & "")
-                jrR.encType = Trim(jrR.encType & "")
-                jrR.Etc16 = Trim(jrR.Etc16 & "")
-                jrR.Etc17 = Trim(jrR.Etc17 & "")
+                jrR.Etc15 = Trim(jRow.Etc15 & "")
+                jrR.encType = Trim(jRow.Enctype & "")
+                jrR.Etc16 = Trim(jRow.Etc16 & "")
+                jrR.Etc17 = Trim(jRow.Etc17 & "")
                 jrR.jrEtc7 = Trim(jrR.Etc17)
                 If Trim(jrR.jrEtc7) = "" Then
                     jrR.jrEtc7 = "000000"
                 End If
-                jrR.Etc18 = Trim(jrR.Etc18 & "")
+                jrR.Etc18 = Trim(jRow.Etc18 & "")
                 jrR.jrEtc8 = Trim(jrR.Etc18)
-                jrR.Etc19 = Trim(jrR.Etc19 & "")
-                jrR.Etc20 = Trim(jrR.Etc20 & "")
-                jrR.birthDay = Trim(jrR.birthDay & "")
+                jrR.Etc19 = Trim(jRow.Etc19 & "")
+                jrR.Etc20 = Trim(jRow.Etc20 & "")
+                jrR.birthDay = Trim(jRow.Birthday & "")
                 jrR.Jr11 = jrR.birthDay
-                jrR.skCode = Trim(jrR.skCode & "")
+                jrR.skCode = Trim(jRow.Skcode & "")
                 jrR.Jr18 = jrR.skCode
-                jrR.sKwamok = Trim(jrR.skKwamok & "")
+                jrR.skKwamok = Trim(jRow.Skkwamok & "")
                 jrR.Jr19 = jrR.skKwamok
-                jrR.bohunGubun = Trim(jrR.bohunGubun & "")
+                jrR.bohunGubun = Trim(jRow.Bohungubun & "")
                 jrR.Jr20 = jrR.bohunGubun
-                jrR.Pulv = Trim(jrR.Pulv & "")
-                jrR.trustJinryo = Trim(jrR.Etc23 & "")
-                jrR.jojeNotCalculate = Trim(jrR.Etc24 & "")
-                jrR.notInfectSupervision = Trim(jrR.Etc25 & "")
-                jrR.herbs = Trim(jrR.herbs)
+                jrR.Pulv = Trim(jRow.Pulv & "")
+                jrR.trustJinryo = Trim(jRow.Etc23 & "")
+                jrR.jojeNotCalculate = Trim(jRow.Etc24 & "")
+                jrR.notInfectSupervision = Trim(jRow.Etc25 & "")
+                jrR.herbs = Trim(jRow.Herbs)
 
-                jrR.ReIn = Trim(jrR.ReIn & "")
-                jrR.NonConfront = Trim(jrR.Etc26 & "")
+                jrR.ReIn = Trim(jRow.Rein & "")
+                jrR.NonConfront = Trim(jRow.Etc26 & "")
 
                 Jr = jrR
             Next

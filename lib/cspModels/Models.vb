@@ -265,6 +265,23 @@ Namespace cspModels.Jinryo
         Public Property Etc11 As String
         Public Property Etc12 As String
         Public Property Etc13 As String
+        Public Property Etc14 As String
+        Public Property Etc15 As String
+        Public Property Etc16 As String
+        Public Property Etc17 As String
+        Public Property Etc18 As String
+        Public Property Etc19 As String
+        Public Property Etc20 As String
+        Public Property Etc23 As String
+        Public Property Etc24 As String
+        Public Property Etc25 As String
+        Public Property Etc26 As String
+        Public Property Skcode As String
+        Public Property Skkwamok As String
+        Public Property Bohungubun As String
+        Public Property Pulv As String
+        Public Property Herbs As String
+        Public Property Rein As String
         Public Property Dc As String
         Public Property Vcode As String
         Public Property Np As String
