@@ -69,8 +69,8 @@ Public Class frmCodeInsert
 
         Dim nPos As Integer = Len(MyMyung)
         ' Drops the last two characters of the name. A 10-character combo text gives 7 characters
-        ' from position 4, of which 5 are kept. Empty text makes nPos -2, and Strings.Left throws.
-        nPos = nPos - 2
+        ' from position 4, of which 5 are kept. A shorter name leaves nothing.
+        nPos = Math.Max(nPos - 2, 0)
 
         MyMyung = Strings.Left(MyMyung, nPos)
 
