@@ -546,14 +546,16 @@ Partial Public Class frmRestraint
                 iarow = .ActiveRowIndex '<-- 사유를 클릭후 직접 더블클릭으로 입력....
                 CellX(sprRecord.Sheets(0), iarow, "사유").Value = SayuText
             Else
-                ' Otherwise, the first row with an empty reason is used. If none is empty, iarow
-                ' stays 0 and row 0 is used.
+                ' Otherwise, the first row with an empty reason is used. If none is empty, a row
+                ' is added below the others.
+                iarow = .RowCount
                 For rowIdx = 0 To .RowCount - 1
                     If CellX(sprRecord.Sheets(0), rowIdx, "사유").Value = "" Then '원레는 empty   
                         iarow = rowIdx
                         Exit For
                     End If
                 Next
+                If iarow = .RowCount Then .RowCount += 1
 
                 CellX(sprRecord.Sheets(0), iarow, "날짜").Value = Format(Now, "yyyy-MM-dd")
 
