@@ -69,6 +69,10 @@ Public Class RestraintTests
 
     <Fact>
     Public Sub Open_ListsInpatients_AndFilters_ByStationAndWard()
+        Call New clsPsyTheraphy().RestraintLoad(Nurse, "00000101")
+        Using shown = Application.OpenForms.OfType(Of frmRestraint)().Single()
+            Assert.Equal(Date.Today, shown.dtpIbdate.Value.Date)
+        End Using
         Dim f = Open()
         Assert.Equal(2, f.sprList.Sheets(0).RowCount)
         Assert.Equal("00000101", f.txtChart.Text)
@@ -204,6 +208,12 @@ Public Class RestraintTests
         sv.SetActiveCell(0, 0)
         Run(f, "sprSayu_CellDoubleClick", f.sprSayu, Click(f.sprSayu, 3))
         Assert.Equal({"라", "1 간호문제", ""}, {CellX(sv, 2, "사유").Text, CellX(sv, 2, "입력구분").Text, CellX(sv, 3, "입력구분").Text})
+        For r = 3 To sv.RowCount - 1
+            CellX(sv, r, "사유").Value = "칸 " & r
+        Next
+        Dim first = CellX(sv, 0, "사유").Text
+        Run(f, "sprSayu_CellDoubleClick", f.sprSayu, Click(f.sprSayu, 0))
+        Assert.Equal({"가", first}, {CellX(sv, 500, "사유").Text, CellX(sv, 0, "사유").Text})
     End Sub
 
     <Fact>
@@ -250,6 +260,12 @@ Public Class RestraintTests
             Assert.Equal(1, f.sprCode.Sheets(0).RowCount)
             Run(f, "Choose", 0)
             Assert.Equal({"00000001", "타인을 때리려 함"}, {f.retCode, f.retMessage})
+        End Using
+        Using f As New frmCodeInsert With {.CodeUsrR = Nurse}, closer As New Timer With {.Interval = 100, .Enabled = True}
+            AddHandler closer.Tick, Sub() Application.OpenForms.OfType(Of frmCodeSearch)().ToList().ForEach(Sub(s) s.Close())
+            f.cmbGubun.Text = "R1"
+            Run(f, "btnJo_Click", f, EventArgs.Empty)
+            Assert.Equal("", f.txtJo.Text)
         End Using
     End Sub
 

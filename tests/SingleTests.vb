@@ -214,6 +214,15 @@ Public Class SingleTests
         Assert.Equal(51, Headers(f).Count)
         f.sprHistory.SetViewportTopRow(0, f.sprHistory.Sheets(0).RowCount - 1)
         Assert.Equal(55, Headers(f).Count)
+
+        ' 김입원's 51st and 52nd sessions fall on one day, which the first page can't hold whole.
+        For i = 4 To 54
+            Session("NN001", Date.ParseExact(D, "yyyyMMdd", Nothing).AddDays(-Math.Min(i, 53)).ToString("yyyyMMdd"), If(i = 54, "1000", "0900"), "0910", "회기 " & i)
+        Next
+        f = Open()
+        Run(f, "sprList_CellDoubleClick", f.sprList, Click(f.sprList, 0))
+        f.sprHistory.SetViewportTopRow(0, f.sprHistory.Sheets(0).RowCount - 1)
+        Assert.Equal(52, Headers(f).Count)
     End Sub
 
     <Fact>
