@@ -1,4 +1,4 @@
-﻿Imports System.Drawing
+Imports System.Drawing
 Imports System.Data
 Imports System.Data.OleDb
 Imports cspModCommon.modSpread
